@@ -1,0 +1,53 @@
+Partial Class MdiMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TSM_FitStudentPeak As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_FitSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSM_FitExtremeLeft As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_FitExtremeRight As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_FitLogNormalLeft As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_FitLogNormRight As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_FitAssymetricMix As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_ToolsSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSM_DifferentiateSmooth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_Differentiate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_ToolsSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSM_Indexing As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_ToolsSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSM_ConvoluteACFCCF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_FourierFFTIFFT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_WinVertical As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSM_Show_Separator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSM_ShowData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents TSB_Open As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Print As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Save As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Separator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_DAQStart As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_DAQRepeat As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_DAQPause As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Auto As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Dec As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Inc As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Separator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_LIN As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_LOG As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Separator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_Set_Measurement As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Separator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_Marker As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Separator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_TileHor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_TileVert As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Cascade As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Separator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSB_Help As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TSB_Separator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Timer_Clock As System.Windows.Forms.Timer
+    Friend WithEvents Timer_Refresh As System.Windows.Forms.Timer
+    Friend WithEvents TSS_lbl_info As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TSS_lbl_USB As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+End Class
