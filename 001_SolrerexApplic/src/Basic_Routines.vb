@@ -45,23 +45,8 @@ Module Basic_Routines
     Public Start_FLG As Boolean    'flag to detect a start of a new DAQ
 
     'INI-file access
-    Public Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
-    Public Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
     'GDI drawing functions
-    Private Declare Function SetMapMode Lib "GDI32" (ByVal hDC As Integer, ByVal nMapMode As Integer) As Boolean
-    Private Declare Function SetPixelV Lib "GDI32" (ByVal hDC As Integer, ByVal X As Integer, ByVal Y As Integer, ByVal crColor As Integer) As Boolean
-    Private Declare Function SetViewportExtEx Lib "GDI32" (ByVal hDC As Integer, ByVal nX As Integer, ByVal nY As Integer, ByVal lpSize As IntPtr) As Boolean
-    Private Declare Function SetViewportOrgEx Lib "GDI32" (ByVal hDC As Integer, ByVal nX As Integer, ByVal nY As Integer, ByVal lpPoint As IntPtr) As Boolean
-    Private Declare Function SetWindowExtEx Lib "GDI32" (ByVal hDC As Integer, ByVal nX As Integer, ByVal nY As Integer, ByVal lpSize As IntPtr) As Boolean
-    Private Declare Function SetWindowOrgEx Lib "GDI32" (ByVal hDC As Integer, ByVal nX As Integer, ByVal nY As Integer, ByVal lpPoint As IntPtr) As Boolean
-    Private Declare Function SaveDC Lib "GDI32" (ByVal hDC As Integer) As Boolean
-    Public Declare Function RestoreDC Lib "GDI32" (ByVal hDC As Integer, ByVal nSavedDC As Integer) As Boolean
-    Public Declare Function LineTo Lib "gdi32.dll" (ByVal hdc As Integer, ByVal x As Integer, ByVal y As Integer) As Boolean
-    Public Declare Function MoveToEx Lib "gdi32.dll" (ByVal hdc As Integer, ByVal x As Integer, ByVal y As Integer, ByVal lpPoint As IntPtr) As Boolean
-    Public Declare Function CreatePen Lib "gdi32.dll" (ByVal nPenStyle As Integer, ByVal nWidth As Integer, ByVal crColor As Integer) As Integer
-    Public Declare Function SelectObject Lib "gdi32.dll" (ByVal hDC As Integer, ByVal hObject As Integer) As Integer
-    Public Declare Function DeleteObject Lib "gdi32.dll" (ByVal hObject As Integer) As Integer
 
     'common file and USB parameters
     Public DataStart As Byte = 48
@@ -2391,7 +2376,7 @@ Module Basic_Routines
         max_x = child_property(windx).max_chan
         Log_Flg = child_property(windx).Log_Flg
         win_idx = child_property(windx)
-        Dim gHDC As Integer = graphs(windx).PB_Plot.CreateGraphics.GetHdc().ToInt32()
+        Dim gHDC As Integer = GetDC(graphs(windx).PB_Plot.Handle)
         Try
 
             If (mrk_windx = windx) Then
@@ -2498,7 +2483,7 @@ Module Basic_Routines
         max_x = child_property(windx).max_chan
         Log_Flg = child_property(windx).Log_Flg
         win_idx = child_property(windx)
-        Dim gHDC As Integer = graphs(windx).PB_Plot.CreateGraphics.GetHdc().ToInt32()
+        Dim gHDC As Integer = GetDC(graphs(windx).PB_Plot.Handle)
 
         Try
             If (mrk_windx = windx) Then
@@ -2746,7 +2731,7 @@ Module Basic_Routines
         Log_Flg = child_property(windx).Log_Flg
         win_idx = child_property(windx)
 
-        dev_hand = graphs(windx).PB_Plot.CreateGraphics.GetHdc().ToInt32()
+        dev_hand = GetDC(graphs(windx).PB_Plot.Handle)
         back_color = RGB(back(0), back(1), back(2))
         evnt_color = RGB(255, 0, 0)
         dwg_color = RGB(fore(0), fore(1), fore(2))
@@ -3596,7 +3581,7 @@ Module Basic_Routines
         Dim oldpen As Integer
         Dim min_x As Integer = child_property(idx).min_chan
         Dim max_x As Integer = child_property(idx).max_chan
-        Dim hdc As Integer = graphs(idx).PB_Plot.CreateGraphics.GetHdc().ToInt32()
+        Dim hdc As Integer = GetDC(graphs(idx).PB_Plot.Handle)
 
         WinRescale(hdc, idx, min_x, max_x)
         pen = CreatePen(0, 0, RGB(back(0), back(1), back(2)))

@@ -26,7 +26,7 @@ Public Class Child
     'Colocamos el marcador en la posición x_pos
     Private Sub Set_Marker(ByVal x_pos As Integer)
         ' Marker drawing goes through the GDI handle of this window's plot box.
-        Dim hdc As Integer = graphs(windx).PB_Plot.CreateGraphics().GetHdc().ToInt32()
+        Dim hdc As Integer = GetDC(graphs(windx).PB_Plot.Handle)
         Dim col_data() As Integer = child_property(windx).clr_data
         Dim old_pos As Integer = child_property(windx).marker(mark_idx)
         Dim win_min As Integer = child_property(windx).min_chan
@@ -266,7 +266,7 @@ Public Class Child
 
         Dim mouseX As Integer = Control.MousePosition.X         'Almacena posición del ratón
         '
-        Dim hdc As Integer = Me.PB_Plot.CreateGraphics().GetHdc().ToInt32()      'Obtiene el device ***
+        Dim hdc As Integer = GetDC(Me.PB_Plot.Handle)      'Obtiene el device ***
         Dim showcoord As Graphics = PB_Plot.CreateGraphics()
         Dim p As New Pen(mask_color)
 
@@ -409,7 +409,7 @@ Public Class Child
         back_color = System.Drawing.Color.FromArgb(back(0), back(1), back(2))
 
         '
-        Dim hdc As Integer = PB_Plot.CreateGraphics().GetHdc().ToInt32()         'Obtiene el device ***
+        Dim hdc As Integer = GetDC(PB_Plot.Handle)         'Obtiene el device ***
         Dim showcoord As Graphics = PB_Plot.CreateGraphics()                'Permite dibujar sobre la grafica
         Dim p As New Pen(mask_color)                                        'Genera un pen de color mask_color
         Dim b As New Pen(back_color)                                        'Genera un pen de color back_color
@@ -814,7 +814,7 @@ Public Class Child
         Dim win_max As Integer = child_property(windx).max_chan
         Dim win_range As Integer = win_max - win_min
         Dim mask_color As System.Drawing.Color = System.Drawing.Color.FromArgb(255 Xor back(0), 255 Xor back(1), 255 Xor back(2))
-        Dim hdc As Integer = PB_Plot.CreateGraphics().GetHdc().ToInt32  
+        Dim hdc As Integer = GetDC(PB_Plot.Handle)  
 
         ' During a zoom drag the key is only marked as input and nothing else happens.
         If bHaveMouse And mouse_action = 0 Then

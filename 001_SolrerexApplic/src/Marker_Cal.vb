@@ -43,7 +43,7 @@ Public Class Marker_Cal
 
         ' This local hides the field of the same name.
         Dim win_idx As Byte = CByte(MdiMain.ActiveMdiChild.Tag)
-        Dim child As GenProperty = child_property(win_idx)
+        Dim child As ChildStatus = child_property(win_idx)
 
         ' The INI reads must come before the radio buttons are set. Setting Checked runs the
         ' CheckedChanged handlers, and those format lambda and E_Peak into the text box.

@@ -89,7 +89,7 @@ Module General
         EncodeArray(ByteAsciiArray, Password)
         Text = System.Text.Encoding.GetEncoding(1252).GetString(ByteAsciiArray)
     End Sub
-    Public Function USB_Ctrl_Trans(ByRef CmdStrg As String, ByVal in_data As String) As String
+    Public Function USB_Ctrl_Trans(ByRef CmdStrg As String, Optional ByVal in_data As String = Nothing) As String
         ' Purpose: Transfers command and data to the usb interface on the proper port
         'EXIT:    Returns "Ok" if no data is to be returned, a response or error messages if such data
         '          is to be returned to the calling function
