@@ -1,0 +1,48 @@
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Drives the programs' forms on the test thread, as the message loop would.</summary>
+Module Ui
+
+    Public Sub Pump(Optional ByVal ms As Integer = 300)
+        Dim t As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While DateTime.Now < t
+    End Sub
+
+    ''' <summary>001's main form, started once as the application framework does.</summary>
+    Public Function Main001() As Solrerex_Applic.MdiMain
+        Dim f As Solrerex_Applic.MdiMain = Solrerex_Applic.My.MyProject.Forms.MdiMain
+        If Not f.Visible Then
+            f.Show()
+            Pump(1500)
+        End If
+        Return f
+    End Function
+
+    ''' <summary>Runs a modal action; the first form it opens is handed to inspect, then closed.</summary>
+    Public Function WithDialog(ByVal open As Action, ByVal inspect As Action(Of Form)) As Boolean
+        Dim seen As Boolean = False
+        Dim before As New List(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If Not before.Contains(f) AndAlso f.Visible Then
+                                           timer.Stop()
+                                           seen = True
+                                           If inspect IsNot Nothing Then inspect(f)
+                                           If Not f.IsDisposed Then f.Close()
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        open()
+        timer.Stop()
+        Return seen
+    End Function
+
+End Module
