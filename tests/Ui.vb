@@ -1,4 +1,5 @@
 Imports System.Threading
+Imports System.Linq
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -46,3 +47,23 @@ Module Ui
     End Function
 
 End Module
+
+''' <summary>A copy of the example device file in a fresh folder; its log lands beside it.</summary>
+Public Class DeviceFile
+    Public ReadOnly Path As String
+
+    Public Sub New()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Path = IO.Path.Combine(dir, "device.txt")
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "device-example.txt"), Path)
+    End Sub
+
+    Public Function Device() As Jungo.usb_lib.UsbDevice
+        Return New Jungo.usb_lib.UsbDevice(Path)
+    End Function
+
+    Public Function Log() As String()
+        Return If(IO.File.Exists(Path & ".log"), IO.File.ReadAllLines(Path & ".log"), New String() {})
+    End Function
+End Class
