@@ -10,7 +10,7 @@ Public Class DeviceTests
         BR.DEV_FLG = True
         Try
             Assert.Equal("6234", BR.USB_Ctrl_Trans("C00331CE01FE02", ""))
-            Assert.Equal("00000000", BR.USB_Ctrl_Trans("C003A06F01FE04", ""))
+            Assert.Equal("0000", BR.USB_Ctrl_Trans("C00399AA01FE02", ""))
             Assert.Equal("Ok", BR.USB_Ctrl_Trans("400430CF01FE01", "43"))
             Assert.Equal("Ctrl_Error", BR.USB_Ctrl_Trans("400430CF01FE01", ""))
         Finally

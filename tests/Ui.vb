@@ -67,3 +67,28 @@ Public Class DeviceFile
         Return If(IO.File.Exists(Path & ".log"), IO.File.ReadAllLines(Path & ".log"), New String() {})
     End Function
 End Class
+
+Module Cfg
+    ''' <summary>002's main form started anew, with the given device file attached (Nothing: none).</summary>
+    Public Function Main002(ByVal dev As DeviceFile) As ElbeZa.Main_Cfg
+        Dim forms = ElbeZa.My.MyProject.Forms
+        If forms.Main_Cfg.Visible Then forms.Main_Cfg.Close()
+        ElbeZa.General.DEV_FLG = False
+        ElbeZa.General.PWD_FLG = False
+        Environment.SetEnvironmentVariable("USB_DEVICE_FILE", If(dev Is Nothing, Nothing, dev.Path))
+        Try
+            forms.Main_Cfg.Show()
+            Pump()
+        Finally
+            Environment.SetEnvironmentVariable("USB_DEVICE_FILE", Nothing)
+        End Try
+        Return forms.Main_Cfg
+    End Function
+
+    ''' <summary>Clicks a button that opens a message box and returns the box's caption.</summary>
+    Public Function MessageOf(ByVal click As Action) As String
+        Dim caption As String = Nothing
+        WithDialog(click, Sub(m) caption = m.Text)
+        Return caption
+    End Function
+End Module
