@@ -92,3 +92,58 @@ Module Cfg
         Return caption
     End Function
 End Module
+
+Module Dialogs
+    ''' <summary>
+    ''' Runs an action while a timer answers the forms it opens: each new visible form is offered to
+    ''' the steps in turn until one returns True (handled).
+    ''' </summary>
+    Public Sub Answer(ByVal open As Action, ByVal ParamArray steps() As Func(Of Form, Boolean))
+        Dim before As New List(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If before.Contains(f) OrElse Not f.Visible Then Continue For
+                                       For Each stp In steps
+                                           If stp(f) Then before.Add(f) : Exit For
+                                       Next
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            open()
+        Finally
+            timer.Stop()
+        End Try
+    End Sub
+
+    Private Function Controls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Controls(x)))
+    End Function
+
+    ''' <summary>A step that answers Mono's open or save file dialog with the given path.</summary>
+    Public Function FileDialogAnswer(ByVal path As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If f.GetType().FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return False
+                   Dim name As ComboBox = Controls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   name.Text = path
+                   Controls(f).OfType(Of Button).First(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>True while a message box or a file dialog is open over the program's forms.</summary>
+    Public Function BoxOpen() As Boolean
+        Return Application.OpenForms.Cast(Of Form).Any(Function(x) x.Visible AndAlso (x.GetType().Name = "MessageBoxForm" OrElse x.GetType().Name = "DialogForm"))
+    End Function
+
+    ''' <summary>A step that handles a form of type T, once the given condition holds.</summary>
+    Public Function OnForm(Of T As Form)(ByVal act As Action(Of T), Optional ByVal ready As Func(Of T, Boolean) = Nothing) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T OrElse (ready IsNot Nothing AndAlso Not ready(DirectCast(f, T))) Then Return False
+                   ' Posted, so a dialog the action opens runs outside this timer's tick.
+                   f.BeginInvoke(Sub() act(DirectCast(f, T)))
+                   Return True
+               End Function
+    End Function
+End Module

@@ -9,12 +9,13 @@ Public Class ExtDataDef
 
     Private Sub Button_Cancel_Click(sender As Object, e As EventArgs) Handles Button_Cancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub Button_Ok_Click(sender As Object, e As EventArgs) Handles Button_Ok.Click
-        ' ShowDialog returns this value to the caller.
+        ' ShowDialog returns this value to the caller, which then reads the buttons of this
+        ' (closed, not disposed) form.
         Me.DialogResult = Windows.Forms.DialogResult.OK
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

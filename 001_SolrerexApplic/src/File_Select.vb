@@ -52,9 +52,9 @@ Public Class File_Select
 
                 path_name = .FileName
                 SelectedPath = IO.Path.GetDirectoryName(path_name)
-                last_pos = path_name.LastIndexOf("\")
+                last_pos = path_name.LastIndexOf(IO.Path.DirectorySeparatorChar)
                 ' LastIndexOf counts from 0 and Mid from 1, so +2 starts just after the last
-                ' backslash. For "C:\d\a.pos", last_pos is 4 and Mid starts at character 6, giving
+                ' separator. For "C:\d\a.pos", last_pos is 4 and Mid starts at character 6, giving
                 ' "a.pos". After a save dialog SelectedFile holds only the name; after
                 ' ExplorerOpen it holds the full path.
                 SelectedFile = Mid(path_name, last_pos + 2, path_name.Length)
@@ -580,7 +580,7 @@ Public Class File_Select
         Dim y_minval As Integer
         Dim str_type As String
         Dim line_content As String = ""
-        Dim point_idx As Integer
+        Dim point_idx As Integer = 1
         Dim line_idx As Integer
         Dim y_maxval As Integer = 0
         Dim my_sum As Long = 0
@@ -605,7 +605,7 @@ Public Class File_Select
                     Calc_Table(line_idx + 1) = CByte(line_content)
                     If CByte(line_content) > 0 Then Calc_Counter += 1
                 Else
-                    ' new_data holds 0 to 4097. Data start at index 0, and reading stops once
+                    ' new_data holds 0 to 4097. Data start at channel 1, and reading stops once
                     ' index 4096 is filled.
                     If point_idx > 4096 Then Exit Do
                     line_content = FileReader.ReadLine
@@ -620,7 +620,8 @@ Public Class File_Select
 
             win_idx = GetNewWinIdx()
             child_property(win_idx).min_chan = 1
-            child_property(win_idx).max_chan = point_idx - 1
+            ' The read past the last line stored one more 0, which is not a channel.
+            child_property(win_idx).max_chan = point_idx - 2
             child_property(win_idx).max_y = y_maxval
             child_property(win_idx).sum_cts = my_sum
             child_property(win_idx).min_y = y_minval
@@ -1621,7 +1622,9 @@ Public Class File_Select
 
             Exit Sub
         End If
-        ' In the save modes the save routine may already have disposed the form.
+        ' In the save modes the save routine may already have disposed the form. The result ends
+        ' the modal loop, which a Dispose alone does not end under Mono.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Dispose()
     End Sub
 End Class
