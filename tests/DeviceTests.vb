@@ -38,6 +38,7 @@ Public Class DeviceTests
     Public Sub TransferPsd1_TurnsTheDataBlockIntoStatusWordsAndBins()
         Main001()
         Dim dev As New DeviceFile()
+        dev.SetValue("PSD1_STATUS", "0,0,5,1,0,0,12000,11000,10500,6000,5800,1")
         Dim pipes = dev.Device().GetpPipesList()
         BR.CtrlPipe = pipes(0)
         BR.DataPipe = pipes(1)
@@ -56,6 +57,7 @@ Public Class DeviceTests
         Assert.Equal(6000, BR.RealTime(0))
         Assert.Equal(12000, BR.ADC_Rate(0))
         Assert.Equal(1, BR.daq_status)
+        Assert.Equal(4294967296.0, CDbl(BR.child_property(1).sum_cts))
     End Sub
 
 End Class

@@ -93,6 +93,7 @@ Public Class FileTests
         Next
         BR.graphs(1).Activate()
         Pump()
+        Assert.Equal(1, CInt(main.ActiveMdiChild.Tag))
         Dim target As String = Path.Combine(dir, "saved")
         Answer(Sub() main.TSM_FileSaveAs.PerformClick(),
                OnForm(Of File_Select)(Sub(fs)

@@ -14,14 +14,24 @@ Module Ui
         Loop While DateTime.Now < t
     End Sub
 
-    ''' <summary>001's main form, started once as the application framework does.</summary>
-    Public Function Main001() As Solrerex_Applic.MdiMain
-        Dim f As Solrerex_Applic.MdiMain = Solrerex_Applic.My.MyProject.Forms.MdiMain
-        If Not f.Visible Then
-            f.Show()
+    ''' <summary>
+    ''' 001's main form started anew, as the application framework does, with the given device
+    ''' file attached (Nothing: demo mode). The acquisition state of the previous start is cleared.
+    ''' </summary>
+    Public Function Main001(Optional ByVal dev As DeviceFile = Nothing) As Solrerex_Applic.MdiMain
+        Dim forms = Solrerex_Applic.My.MyProject.Forms
+        If forms.MdiMain.Visible Then forms.MdiMain.Dispose()
+        Solrerex_Applic.Basic_Routines.DEV_FLG = False
+        Solrerex_Applic.Basic_Routines.DAQ_FLG = False
+        Solrerex_Applic.Basic_Routines.daq_status = 0
+        Environment.SetEnvironmentVariable("USB_DEVICE_FILE", If(dev Is Nothing, Nothing, dev.Path))
+        Try
+            forms.MdiMain.Show()
             Pump(1500)
-        End If
-        Return f
+        Finally
+            Environment.SetEnvironmentVariable("USB_DEVICE_FILE", Nothing)
+        End Try
+        Return forms.MdiMain
     End Function
 
     ''' <summary>Runs a modal action; the first form it opens is handed to inspect, then closed.</summary>
@@ -62,6 +72,11 @@ Public Class DeviceFile
     Public Function Device() As Jungo.usb_lib.UsbDevice
         Return New Jungo.usb_lib.UsbDevice(Path)
     End Function
+
+    ''' <summary>Gives the key a new value in the device file.</summary>
+    Public Sub SetValue(ByVal key As String, ByVal value As String)
+        IO.File.WriteAllLines(Path, IO.File.ReadAllLines(Path).Where(Function(l) Not l.StartsWith(key & "=")).Concat({key & "=" & value}))
+    End Sub
 
     Public Function Log() As String()
         Return If(IO.File.Exists(Path & ".log"), IO.File.ReadAllLines(Path & ".log"), New String() {})

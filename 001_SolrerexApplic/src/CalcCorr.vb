@@ -187,6 +187,7 @@ Public Class CalcCorr
 
     '--------------------------------------------------------
     Private Sub Button_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Cancel.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Dispose()
     End Sub
 

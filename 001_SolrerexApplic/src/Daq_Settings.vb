@@ -549,6 +549,7 @@ Public Class DAQ_Settings
 
     Private Sub Button_Cancel_Click(sender As Object, e As EventArgs) Handles Button_Cancel.Click
         daq_saved = True
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Dispose()
     End Sub
 

@@ -499,7 +499,7 @@ Partial Public Class MdiMain
                         Next
                         answer = USB_Ctrl_Trans(cmd, block)
                         cnt += 64
-                        My.Forms.DLGFirmware.ProgressBar1.Value = CInt(i / 1023 * 100)
+                        My.Forms.DLGFirmware.ProgressBar1.Value = CInt(i / (blocks - 1) * 100)
                     Next
                 End If
 

@@ -1,0 +1,161 @@
+Imports System.IO
+Imports Solrerex_Applic
+Imports BR = Solrerex_Applic.Basic_Routines
+
+Public Class AcquisitionTests
+
+    Private Shared ReadOnly Yes As Func(Of Form, Boolean) =
+        Function(f)
+            If f.GetType().Name <> "MessageBoxForm" Then Return False
+            f.BeginInvoke(Sub() f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text = "OK").PerformClick())
+            Return True
+        End Function
+
+    <Fact>
+    Public Sub DemoMode_StartBreakContinueAndErase()
+        Dim main As MdiMain = Main001()
+        Answer(Sub() main.TSM_Acqu_Start.PerformClick(), Yes)
+        Pump(1500)
+        Assert.True(BR.DAQ_FLG)
+        Assert.True(BR.raw_data(1).Skip(1).Sum() > 0)
+        main.TSM_Acqu_Break.PerformClick()
+        Assert.Equal(2, BR.daq_status)
+        Assert.True(main.TSM_Acqu_Cont.Enabled)
+        main.TSM_Acqu_Cont.PerformClick()
+        Assert.True(BR.DAQ_FLG)
+        main.TSM_Acqu_Break.PerformClick()
+        Answer(Sub() main.TSM_Acqu_Erase_PSD1.PerformClick(), Yes)
+        Assert.Equal(0, BR.raw_data(1).Skip(1).Sum())
+    End Sub
+
+    <Fact>
+    Public Sub Device_AttachReadsFirmwareMemoryAndHardwareParameters()
+        Dim main As MdiMain = Main001(New DeviceFile())
+        Assert.True(BR.DEV_FLG)
+        Assert.Equal("00000000000000002612010000118466", BR.Serial_No)
+        Assert.True(BR.HVM_FLG)
+        Assert.Equal(4000, BR.max_hv)
+        Assert.Equal(" USB Attached", main.TSS_lbl_USB.Text)
+        WithDialog(Sub() main.TSM_HelpAbout.PerformClick(),
+                   Sub(f)
+                       Dim about As About = DirectCast(f, About)
+                       Assert.Equal("FW-Release: 2.52 (FRAM)", about.lbl_FW_revision.Text)
+                       Assert.Contains("2612-0100-0011-8466", about.lbl_serno.Text)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Device_StartSendsItsSequenceAndShowsTheDeviceSpectrum()
+        Dim dev As New DeviceFile()
+        Dim main As MdiMain = Main001(dev)
+        Assert.Equal(0, BR.daq_status)
+        Answer(Sub() main.TSM_Acqu_Start.PerformClick(), Yes)
+        Pump(1500)
+        Dim log As String() = dev.Log()
+        Assert.Contains("400110EF03FC00 ", log)
+        Assert.Contains("400210EF01FE00 ", log)
+        Assert.Contains("400110EF01FE00 ", log)
+        ' The device now reports a running acquisition; its spectrum is read at each refresh.
+        dev.SetValue("C00320DF01FE20", "0000000000000000E02E0000F82A00000429000070170000A816000001000000")
+        dev.SetValue("PSD1_STATUS", "0,0,1000,0,0,0,12000,11000,10500,6000,5800,1")
+        Pump(1500)
+        Assert.True(BR.DAQ_FLG)
+        Assert.Equal(5050, BR.raw_data(1)(300))
+        Assert.Equal(6000, BR.RealTime(0))
+        dev.SetValue("PSD1_BINS", String.Join(",", Enumerable.Repeat("7", 600)))
+        Pump(1500)
+        Assert.Equal(7, BR.raw_data(1)(300))
+    End Sub
+
+    <Fact>
+    Public Sub Device_BinChangeInMeasurementSettingsIsSent()
+        Dim dev As New DeviceFile()
+        Dim main As MdiMain = Main001(dev)
+        Answer(Sub() main.TSM_Set_Measurement.PerformClick(),
+               OnForm(Of DAQ_Settings)(Sub(d)
+                                           d.RB_PSD1_2k.Checked = True
+                                           d.Button_Ok.PerformClick()
+                                       End Sub), Yes)
+        Assert.Equal(2048, BR.PSD1_Bins)
+        Assert.Contains("400430CF01FE01 34", dev.Log())
+    End Sub
+
+    <Fact>
+    Public Sub Device_ProtocolFileLoadsIntoMeasurementSettings()
+        Dim dev As New DeviceFile()
+        Dim main As MdiMain = Main001(dev)
+        Dim mtc As String = Path.Combine(Path.GetDirectoryName(dev.Path), "proto.mtc")
+        File.WriteAllLines(mtc, {"No,Type,Idle,Preset", "1,1,10,500", "2,1,20,600", "3,1,30,700"})
+        Dim frames As String = Nothing
+        Answer(Sub() main.TSM_Set_Measurement.PerformClick(),
+               OnForm(Of DAQ_Settings)(Sub(d)
+                                           d.TabCtrlDAQ.SelectedTab = d.TabMulti
+                                           d.MultiLoad.PerformClick()
+                                           frames = d.txt_Multi1.Text & "-" & d.txt_Multi2.Text
+                                           d.Button_Cancel.PerformClick()
+                                       End Sub),
+               FileDialogAnswer(mtc),
+               OnForm(Of File_Select)(Sub(fs) fs.Button_Ok.PerformClick(), Function(fs) fs.FileListBox.SelectedItem IsNot Nothing AndAlso Not BoxOpen()),
+               Yes)
+        Assert.Equal("1-3", frames)
+        Assert.Equal(20, BR.multi_par(1, 0))
+        Assert.Equal(700, BR.multi_par(2, 1))
+    End Sub
+
+    <Fact>
+    Public Sub Device_HighVoltageIsReadAndSet()
+        Dim dev As New DeviceFile()
+        dev.SetValue("C003718E01FE02", Hex(65535 - 1200))
+        Dim main As MdiMain = Main001(dev)
+        Dim shown As String = Nothing
+        Answer(Sub() main.TSM_Set_HV.PerformClick(),
+               OnForm(Of HV_Adjust)(Sub(hv)
+                                        shown = hv.lbl_act_hv1.Text
+                                        dev.SetValue("C003718E01FE02", Hex(65535 - 1000))
+                                        hv.HSC_hvs1.Value = 1000
+                                        hv.Button_Set.PerformClick()
+                                        hv.Button_Close.PerformClick()
+                                    End Sub))
+        Assert.Equal("Actual High-Voltage at: 1200 Volt", shown)
+        Assert.Contains("4004708F01FE02 FC17", dev.Log())
+        Assert.Contains("4004718E01FE02 03E8", dev.Log())
+    End Sub
+
+    <Fact>
+    Public Sub Device_FirmwareUpdateSendsTheImageBlockByBlock()
+        Dim dev As New DeviceFile()
+        dev.SetValue("C003718E01FE02", "FFFF")
+        Dim main As MdiMain = Main001(dev)
+        ' 69968 data bytes (over 64 KB) in 16-byte records; the last byte is type 6 / major 2, the one before minor 0x40.
+        Dim h86 As String = Path.Combine(Path.GetDirectoryName(dev.Path), "fw.h86")
+        Dim lines As New List(Of String)
+        For a As Integer = 0 To 69967 Step 16
+            Dim data As String = String.Concat(Enumerable.Range(a, 16).Select(Function(k) If(k = 69966, "40", If(k = 69967, "62", (k Mod 251).ToString("X2")))))
+            lines.Add(":10" & (a Mod 65536).ToString("X4") & "00" & data & "00")
+        Next
+        lines.Add(":00000001FF")
+        File.WriteAllLines(h86, lines)
+        Dim progress As Integer = 0
+        Answer(Sub() main.TSM_Set_FWUpdate.PerformClick(), Yes, FileDialogAnswer(h86),
+               Function(f)
+                   If TypeOf f Is DLGFirmware Then progress = Math.Max(progress, DirectCast(f, DLGFirmware).ProgressBar1.Value)
+                   Return False
+               End Function)
+        Dim sent As String() = dev.Log().Where(Function(l) l.StartsWith("4004B04F01FE")).ToArray()
+        Assert.Equal(1094, sent.Length)
+        Assert.StartsWith("4004B04F01FE40 0446", sent(0))
+        Assert.StartsWith("4004B04F01FE18 ", sent(1093))
+        Assert.True(progress > 0)
+        Assert.Equal("Firmware-Update successfully finished", main.TSS_lbl_info.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Device_HardwareResetSendsItsCommand()
+        Dim dev As New DeviceFile()
+        dev.SetValue("C003718E01FE02", "FFFF")
+        Dim main As MdiMain = Main001(dev)
+        Answer(Sub() main.TSM_Set_HWReset.PerformClick(), Yes)
+        Assert.Contains("4002906F01FE00 ", dev.Log())
+    End Sub
+
+End Class
