@@ -44,7 +44,7 @@ Public Class CalcDiff
         ' Rule: order must not exceed left + right - 1 and must be at least the derivative order;
         ' e.g. 2 left and 2 right allow order 1 to 3.
         If (SvG_order <= (SvG_LeftPts + SvG_RightPts - 1) And SvG_order >= derivative) Then
-            SVG_Smooth(sel_win, c_mn, c_mx, SvG_LeftPts, SvG_RightPts, SvG_order, derivative, dummy)
+            SVG_Smooth(sel_win, c_mn, c_mx, SvG_RightPts, SvG_LeftPts, SvG_order, derivative, dummy)
         Else
             MsgBox("Polynomal Order too low!" & vbCrLf & _
                    "No. of points (left + right) must be greater than order of polynomal and" & _

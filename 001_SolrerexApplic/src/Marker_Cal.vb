@@ -128,11 +128,11 @@ Public Class Marker_Cal
             Case 4
                 RB_Angle1.Checked = True
             Case 5
-                RB_Angle2.Checked = True
-            Case 6
                 RB_Energy.Checked = True
-            Case 7
+            Case 6
                 RB_Wavelen.Checked = True
+            Case 7
+                RB_Angle2.Checked = True
         End Select
 
         ' Repeats the separator lookup of the field initializer: 10/3 gives "3,333..." or

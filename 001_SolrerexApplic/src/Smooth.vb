@@ -120,7 +120,7 @@ Public Class Smooth
                 ' The order may be at most left+right-1. For example, 4 left and 4 right allow
                 ' orders up to 7.
                 If SvG_order <= (SvG_LeftPts + SvG_RightPts - 1) Then
-                    Call SVG_Smooth(mdich, min_chan, max_chan, SvG_LeftPts, SvG_RightPts, SvG_order, 0, watch_out)
+                    Call SVG_Smooth(mdich, min_chan, max_chan, SvG_RightPts, SvG_LeftPts, SvG_order, 0, watch_out)
                     If watch_out Then
                         Calc_Counter += 1
                         If Calc_Counter < 32 Then
