@@ -16,35 +16,15 @@ Public Class FileTests
         Return p
     End Function
 
-    Private Shared ReadOnly CloseMessages As Func(Of Form, Boolean) =
-        Function(f)
-            If f.GetType().Name <> "MessageBoxForm" Then Return False
-            f.Close()
-            Return True
-        End Function
-
-    ''' <summary>File > Open Raw-Data (or Calc-Data) of one file, as a user picks it; returns the new window's index.</summary>
-    Private Function Open(ByVal item As ToolStripMenuItem, ByVal file As String, ByVal ParamArray more() As Func(Of Form, Boolean)) As Integer
-        Dim before As Integer = BR.graphs.Count(Function(g) g IsNot Nothing AndAlso Not g.IsDisposed)
-        Dim steps As New List(Of Func(Of Form, Boolean)) From {
-            FileDialogAnswer(file),
-            OnForm(Of File_Select)(Sub(fs) fs.Button_Ok.PerformClick(), Function(fs) fs.FileListBox.SelectedItem IsNot Nothing AndAlso Not BoxOpen())}
-        steps.AddRange(more)
-        steps.Add(CloseMessages)
-        Answer(Sub() item.PerformClick(), steps.ToArray())
-        Pump()
-        Return Array.FindLastIndex(BR.graphs, Function(g) g IsNot Nothing AndAlso Not g.IsDisposed AndAlso g.Text.Contains(file))
-    End Function
-
     <Fact>
     Public Sub OpenRawData_MarkedFilesOpenAsTheirType()
         Dim main As MdiMain = Main001()
-        Dim egy As Integer = Open(main.TSM_FileOpenDAQ, Write("a.egy", "-1", "10", "20", "35", "50", "35", "20"))
+        Dim egy As Integer = OpenFile(main.TSM_FileOpenDAQ, Write("a.egy", "-1", "10", "20", "35", "50", "35", "20"))
         Assert.StartsWith("Loaded DAQ-Data from PSD1: ", BR.graphs(egy).Text)
         Assert.Equal(6, BR.child_property(egy).max_chan)
         Assert.Equal(1, BR.child_property(egy).data_typ)
         Assert.Equal({10, 20, 35, 50, 35, 20}, BR.raw_data(egy).Skip(1).Take(6))
-        Dim pos As Integer = Open(main.TSM_FileOpenDAQ, Write("b.pos", "-1", "1", "2", "3", "-2", "4", "5", "6"))
+        Dim pos As Integer = OpenFile(main.TSM_FileOpenDAQ, Write("b.pos", "-1", "1", "2", "3", "-2", "4", "5", "6"))
         Assert.StartsWith("Loaded DAQ-Data from PSD2: ", BR.graphs(pos).Text)
         Assert.Equal({4, 5, 6}, BR.raw_data(pos).Skip(1).Take(3))
         Assert.Equal({1, 2, 3}, BR.raw_data(pos - 1).Skip(1).Take(3))
@@ -53,7 +33,7 @@ Public Class FileTests
     <Fact>
     Public Sub OpenRawData_UnknownExtensionTakesTheTypeChosenInExtDataDef()
         Dim main As MdiMain = Main001()
-        Dim idx As Integer = Open(main.TSM_FileOpenDAQ, Write("c.dat", "0", "10", "20", "30"),
+        Dim idx As Integer = OpenFile(main.TSM_FileOpenDAQ, Write("c.dat", "0", "10", "20", "30"),
                                   OnForm(Of ExtDataDef)(Sub(x)
                                                             x.RB_Src_PSD1.Checked = True
                                                             x.RB_Typ_POS.Checked = True
@@ -103,7 +83,7 @@ Public Class FileTests
                FileDialogAnswer(target))
         Assert.Contains("Data-Type from INI-File is Energy", File.ReadAllText(target & ".inf"))
         Assert.EndsWith("run 7", File.ReadAllText(target & ".inf").TrimEnd())
-        Dim idx As Integer = Open(main.TSM_FileOpenDAQ, target & ".egy")
+        Dim idx As Integer = OpenFile(main.TSM_FileOpenDAQ, target & ".egy")
         Assert.Equal(BR.child_property(1).max_chan, BR.child_property(idx).max_chan)
         Assert.Equal(BR.raw_data(1).Skip(1).Take(1024), BR.raw_data(idx).Skip(1).Take(1024))
     End Sub
@@ -114,7 +94,7 @@ Public Class FileTests
         Write("t.hdr", "Information on Calculated Data:", "Data are from Detector-No.:  1", "Data are of Type: Energy",
               "Minimum of Data:  0", "Maximum of Data:  50", "Sum over all Data: 150", "Calculation History:")
         Dim acd As String = Write("t.acd", Enumerable.Repeat("0", 32).Concat({"0", "10", "50", "50", "40"}).ToArray())
-        Dim idx As Integer = Open(main.TSM_FileCalc, acd)
+        Dim idx As Integer = OpenFile(main.TSM_FileCalc, acd)
         Assert.StartsWith("Calculated Data: ", BR.graphs(idx).Text)
         Assert.Equal(5, BR.child_property(idx).max_chan)
         Assert.Equal({0, 10, 50, 50, 40}, BR.raw_data(idx).Skip(1).Take(5))
@@ -135,7 +115,7 @@ Public Class FileTests
                OnForm(Of File_Select)(Sub(fs) fs.Button_Ok.PerformClick()), FileDialogAnswer(target))
         Pump()
         Assert.Contains("Information on Calculated Data:", File.ReadAllText(target & ".hdr"))
-        Dim again As Integer = Open(main.TSM_FileCalc, target & ".acd")
+        Dim again As Integer = OpenFile(main.TSM_FileCalc, target & ".acd")
         Assert.Equal(BR.child_property(0).max_chan, BR.child_property(again).max_chan)
         Assert.Equal(BR.raw_data(0).Skip(1).Take(5), BR.raw_data(again).Skip(1).Take(5))
     End Sub

@@ -143,7 +143,8 @@ Module Dialogs
                    Dim name As ComboBox = Controls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                    name.Text = path
                    Controls(f).OfType(Of Button).First(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()
-                   Return True
+                   ' A dialog still busy listing its folder ignores the click; it is answered again.
+                   Return Not f.Visible
                End Function
     End Function
 
@@ -161,4 +162,24 @@ Module Dialogs
                    Return True
                End Function
     End Function
+    Public ReadOnly CloseMessages As Func(Of Form, Boolean) =
+        Function(f)
+            If f.GetType().Name <> "MessageBoxForm" Then Return False
+            f.Close()
+            Return True
+        End Function
+
+    ''' <summary>File > Open Raw-Data (or Calc-Data) of one file, as a user picks it; returns the new window's index.</summary>
+    Public Function OpenFile(ByVal item As ToolStripMenuItem, ByVal file As String, ByVal ParamArray more() As Func(Of Form, Boolean)) As Integer
+        Dim before As Integer = Solrerex_Applic.Basic_Routines.graphs.Count(Function(g) g IsNot Nothing AndAlso Not g.IsDisposed)
+        Dim steps As New List(Of Func(Of Form, Boolean)) From {
+            FileDialogAnswer(file),
+            OnForm(Of Solrerex_Applic.File_Select)(Sub(fs) fs.Button_Ok.PerformClick(), Function(fs) fs.FileListBox.SelectedItem IsNot Nothing AndAlso Not BoxOpen())}
+        steps.AddRange(more)
+        steps.Add(CloseMessages)
+        Answer(Sub() item.PerformClick(), steps.ToArray())
+        Pump()
+        Return Array.FindLastIndex(Solrerex_Applic.Basic_Routines.graphs, Function(g) g IsNot Nothing AndAlso Not g.IsDisposed AndAlso g.Text.Contains(file))
+    End Function
+
 End Module
