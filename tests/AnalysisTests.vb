@@ -55,4 +55,82 @@ Public Class AnalysisTests
         Assert.Equal(6, BR.mark_mode)
     End Sub
 
+    ''' <summary>Drags with the given mouse button over the plot of a window from one channel to another.</summary>
+    Private Sub Drag(ByVal idx As Integer, ByVal button As MouseButtons, ByVal chan1 As Integer, ByVal chan2 As Integer)
+        Dim child As Child = BR.graphs(idx)
+        Dim x = Function(chan As Integer) CInt((chan - BR.child_property(idx).min_chan) * child.PB_Plot.Width / (BR.child_property(idx).max_chan - BR.child_property(idx).min_chan))
+        For Each ev In {New KeyValuePair(Of String, Integer)("PB_Plot_MouseDown", chan1), New KeyValuePair(Of String, Integer)("PB_Plot_MouseMove", chan2), New KeyValuePair(Of String, Integer)("PB_Plot_MouseUp", chan2)}
+            GetType(Child).GetMethod(ev.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(child, {child.PB_Plot, New MouseEventArgs(button, 1, x(ev.Value), 10, 0)})
+        Next
+        Pump()
+    End Sub
+
+    Private Function Peak() As IEnumerable(Of Integer)
+        Return Enumerable.Range(1, 512).Select(Function(k) CInt(20 + 1000 * Math.Exp(-((k - 200) / 10.0) ^ 2 / 2)))
+    End Function
+
+    <Fact>
+    Public Sub FitData_PeakFunctionsFindTheCentre()
+        Dim main As MdiMain = Main001()
+        Dim idx As Integer = Spectrum(main, Peak())
+        For Each item In {main.TSM_FitGaussianPeak, main.TSM_FitLorentzianPeak, main.TSM_FitGaussLorentz, main.TSM_FitLaplacePeak}
+            item.PerformClick()
+            Drag(idx, MouseButtons.Right, 150, 250)
+            Dim result As String = BR.graphs(idx).lbl_info3.Text
+            Dim centre As Double = Double.Parse(Text.RegularExpressions.Regex.Match(result, " at ([0-9.]+)").Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
+            Assert.InRange(centre, 199.5, 200.5)
+            item.PerformClick()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PeakFinder_ListsThePeaksUpToTheLastChannel()
+        Dim main As MdiMain = Main001()
+        Spectrum(main, Enumerable.Range(1, 512).Select(Function(k) CInt(500 + 400 * Math.Sin(2 * Math.PI * k / 32))))
+        Dim found As String = Nothing
+        Answer(Sub() main.TSM_PeakFinder.PerformClick(),
+               OnForm(Of Calc_PeakF)(Sub(pf)
+                                         pf.HSc_PeakW.Value = 16
+                                         pf.Button_Calc.PerformClick()
+                                         found = pf.lbl_Result.Text
+                                         pf.Button_Cancel.PerformClick()
+                                     End Sub))
+        Assert.Equal("Found " & Math_Defs.peak_pos.Count(Function(p) p > 0) & " Peaks in Spectrum", found)
+        Assert.Contains(40, Math_Defs.peak_pos)
+        Assert.Contains(488, Math_Defs.peak_pos)
+    End Sub
+
+    <Fact>
+    Public Sub Fourier_PeriodicInputPeaksAtItsFrequencyAndPhaseIsShown()
+        Dim main As MdiMain = Main001()
+        Dim idx As Integer = Spectrum(main, Enumerable.Range(1, 512).Select(Function(k) CInt(500 + 400 * Math.Sin(2 * Math.PI * k / 32))))
+        Answer(Sub() main.TSM_FourierFFTIFFT.PerformClick(), OnForm(Of Calc_FFTs)(Sub(f) f.Button_Ok.PerformClick()))
+        Dim spectrum0 As Integer() = BR.raw_data(0)
+        Assert.Equal(16, Enumerable.Range(2, BR.child_property(0).max_chan - 1).OrderByDescending(Function(j) spectrum0(j)).First())
+        BR.graphs(idx).Activate()
+        Pump()
+        Answer(Sub() main.TSM_FourierFFTIFFT.PerformClick(),
+               OnForm(Of Calc_FFTs)(Sub(f)
+                                        f.RB_Phase.Checked = True
+                                        f.Button_Ok.PerformClick()
+                                    End Sub))
+        Assert.True(main.Visible)
+        Assert.StartsWith("Calculated Data:", BR.graphs(0).Text)
+    End Sub
+
+    <Fact>
+    Public Sub FitParameter_ShowsTheEquationImage()
+        Dim main As MdiMain = Main001()
+        Dim image As System.Drawing.Image = Nothing
+        Answer(Sub() main.TSM_Set_FitPara.PerformClick(),
+               OnForm(Of FitParameter)(Sub(fp)
+                                           fp.RB_Equation.Checked = True
+                                           fp.RB_Gauss.Checked = True
+                                           image = fp.pic_graf.Image
+                                           fp.Button_Cancel.PerformClick()
+                                       End Sub))
+        Assert.NotNull(image)
+        Assert.NotNull(main.ActiveMdiChild)
+    End Sub
+
 End Class

@@ -74,6 +74,7 @@ Public Class CalcDiff
     End Sub
 
     Private Sub Button_Cancel_Click(sender As System.Object, e As System.EventArgs) Handles Button_Cancel.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
         MyBase.Dispose()
     End Sub
 End Class

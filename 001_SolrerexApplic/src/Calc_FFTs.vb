@@ -50,7 +50,7 @@ Public Class Calc_FFTs
         Else
             For j = 1 To (NPts / 2 - 1)
                 d(j) = base2data(j + 1) / max_val
-                d(NPts / 2 + j) = base2data(NPts / 2 + j) / max_val
+                d(NPts / 2 + j) = base2data(NPts / 2 + j + 1) / max_val
                 child_property(0).min_chan = 1
                 child_property(0).max_chan = NPts
                 ' Maximum and sum come from the first half only, in both modes.

@@ -31,9 +31,9 @@ Module FFT
             ElseIf Calc_FFTs.RB_Blackmann.Checked Then
                 Win_Factor = CSng((0.4265907136715391 - (0.4965606190885641 * Math.Cos(2 * Math.PI * i / (NoPoints - 1))) + (0.07684866723989682 * Math.Cos(4 * Math.PI * i / (NoPoints - 1)))))
             ElseIf Calc_FFTs.RB_Bartlett.Checked Then
-                Win_Factor = CSng(1.0# - Math.Sqrt(((i - NoPoints / 2.0#) / NoPoints / 2.0#) ^ 2.0#))
+                Win_Factor = CSng(1.0# - Math.Sqrt(((i - NoPoints / 2.0#) / (NoPoints / 2.0#)) ^ 2.0#))
             ElseIf Calc_FFTs.RB_Flat.Checked Then
-                Win_Factor = CSng(1.0# - ((i - NoPoints / 2.0#) / NoPoints / 2.0#) ^ 2.0#)
+                Win_Factor = CSng(1.0# - ((i - NoPoints / 2.0#) / (NoPoints / 2.0#)) ^ 2.0#)
             ElseIf Calc_FFTs.RB_Hanning.Checked Then
                 Win_Factor = CSng((0.5 * (1.0# - Math.Cos(2.0# * Math.PI * i / NoPoints))))
             End If
@@ -82,7 +82,7 @@ Module FFT
             ' Atan covers only ±90 degrees, so the branches offset the result by quadrant.
             Win_Factor = 180.0# / Math.PI
             If RealOut(i - 1) >= 0 Then
-                calcdata(i) = CSng(180.0# + Win_Factor * Math.Atan(ImagOut(i - 1) / RealOut(i - 1)))
+                calcdata(i) = CSng(180.0# + Win_Factor * Math.Atan2(ImagOut(i - 1), RealOut(i - 1)))
             ElseIf (RealOut(i - 1) < 0 And ImagOut(i - 1) > 0) Then
                 calcdata(i) = CSng(360.0# + Win_Factor * Math.Atan(ImagOut(i - 1) / RealOut(i - 1)))
             ElseIf (RealOut(i - 1) < 0 And ImagOut(i - 1) < 0) Then
@@ -96,7 +96,7 @@ Module FFT
             For i = 1 To NoPoints
                 Win_Factor = CSng(180.0# / Math.PI)
                 If RealOut(i - 1) >= 0 Then
-                    calcdata(i) = CSng(180.0# + Win_Factor * Math.Atan(ImagOut(i - 1) / RealOut(i - 1)))
+                    calcdata(i) = CSng(180.0# + Win_Factor * Math.Atan2(ImagOut(i - 1), RealOut(i - 1)))
                 ElseIf (RealOut(i - 1) < 0 And ImagOut(i - 1) > 0) Then
                     calcdata(i) = CSng(360.0# + Win_Factor * Math.Atan(ImagOut(i - 1) / RealOut(i - 1)))
                 ElseIf (RealOut(i - 1) < 0 And ImagOut(i - 1) < 0) Then

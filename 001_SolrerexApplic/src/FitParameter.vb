@@ -151,7 +151,7 @@ Public Class FitParameter
         ' CurrentDirectory is the process working directory, which can differ from the program
         ' folder, and the gif files are looked up there. New Bitmap throws if the file cannot be
         ' opened. Function_Idx values without a case (0, 12) leave the path as the bare folder.
-        Dim pic_path As String = Environment.CurrentDirectory & "\"
+        Dim pic_path As String = Environment.CurrentDirectory & IO.Path.DirectorySeparatorChar
         ' The white background and Refresh wipe any curve drawn through CreateGraphics before the
         ' image is assigned.
         pic_graf.BackColor = Color.White

@@ -824,8 +824,8 @@ FIT_OK:
                         dYda(0) = fct / atry(0)
                         dYda(1) = (1 - m) * 2 * clog * atry(0) * X / atry(2) * alam + 8 * m * X / atry(2) * _
                           (atry(0) / ((4 * Y + 1) ^ 2))
-                        dYda(2) = (1 - m) * 2 * clog * atry(0) * Y * alam + _
-                          8 * m * Y * (atry(0) / ((4 * Y + 1) ^ 2))
+                        dYda(2) = (1 - m) * 2 * clog * atry(0) * Y / atry(2) * alam + _
+                          8 * m * Y / atry(2) * (atry(0) / ((4 * Y + 1) ^ 2))
                         '*------------------------------------------------------------------
                     Case 7                'Hamilton  Peak 
                         Y = X * X
@@ -844,7 +844,7 @@ FIT_OK:
                         '*------------------------------------------------------------------
                         '  and calculate derivatives 
                         dYda(0) = alam
-                        dYda(1) = clog / atry(2) * fct
+                        dYda(1) = clog * Sign(X) / atry(2) * fct
                         dYda(2) = clog * Y / atry(2) * fct
                         '*------------------------------------------------------------------
                     Case 9                'Logistic 

@@ -81,6 +81,7 @@ Partial Class MdiMain
     ''' </summary>
     Private Sub TSM_IntDataRate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_IntDataRate.Click
         TSM_IntADCRate.Checked = False
+        TSM_IntTriggerRate.Checked = False
         TSM_IntDataRate.Checked = True
         lbl_RM_Int1.Text = "Data-Rate of Det.1:"
         lbl_RM_Int1.ToolTipText = "Displaying actual Data-Rate of Detector 1"

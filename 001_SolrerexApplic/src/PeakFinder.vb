@@ -8,7 +8,7 @@ Module PeakFinder
         Dim mymax As Integer
         Dim npeaks As Integer
         Dim hpos As Integer
-        Dim loc_dat(UBound(my_data)) As Integer
+        Dim loc_dat(UBound(my_data) + 1) As Integer
         Dim test_max As Double
         Dim par0, par1, chisq, sigma_par0, sigma_par1, corr As Double
         Dim IsOK As Boolean
@@ -93,8 +93,8 @@ Module PeakFinder
                 tmploc_dat(ii) = 0
             Next ii
         Next iii
+        ReDim Preserve peak_pos(hpos + 1)
         If hpos > 0 Then
-            ReDim Preserve peak_pos(hpos + 1)
             Fast_Sort(hpos, peak_pos)
         End If
     End Sub

@@ -383,6 +383,7 @@ Public Class Printing
     Private Sub Button_Close_Click(
       ByVal sender As System.Object,
       ByVal e As System.EventArgs) Handles Button_Close.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
         MyBase.Dispose()
     End Sub 'Button_Close_Click
 
