@@ -4,13 +4,6 @@ Imports BR = Solrerex_Applic.Basic_Routines
 
 Public Class AcquisitionTests
 
-    Private Shared ReadOnly Yes As Func(Of Form, Boolean) =
-        Function(f)
-            If f.GetType().Name <> "MessageBoxForm" Then Return False
-            f.BeginInvoke(Sub() f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text = "OK").PerformClick())
-            Return True
-        End Function
-
     <Fact>
     Public Sub DemoMode_StartBreakContinueAndErase()
         Dim main As MdiMain = Main001()

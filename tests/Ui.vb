@@ -182,4 +182,12 @@ Module Dialogs
         Return Array.FindLastIndex(Solrerex_Applic.Basic_Routines.graphs, Function(g) g IsNot Nothing AndAlso Not g.IsDisposed AndAlso g.Text.Contains(file))
     End Function
 
+    ''' <summary>A step that answers a message box with Yes (or OK).</summary>
+    Public ReadOnly Yes As Func(Of Form, Boolean) =
+        Function(f)
+            If f.GetType().Name <> "MessageBoxForm" Then Return False
+            f.BeginInvoke(Sub() f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text = "OK").PerformClick())
+            Return True
+        End Function
+
 End Module

@@ -1,0 +1,117 @@
+Imports System.IO
+Imports Solrerex_Applic
+Imports BR = Solrerex_Applic.Basic_Routines
+
+Public Class DisplayTests
+
+    Private Function Spectrum(ByVal main As MdiMain) As Integer
+        Dim file As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "peak.egy")
+        IO.File.WriteAllLines(file, {"-1"}.Concat(Enumerable.Range(1, 512).Select(Function(k) CInt(20 + 1000 * Math.Exp(-((k - 200) / 10.0) ^ 2 / 2)).ToString())))
+        IO.File.WriteAllText(Path.ChangeExtension(file, ".inf"), "peak")
+        Dim idx As Integer = OpenFile(main.TSM_FileOpenDAQ, file)
+        BR.graphs(idx).Activate()
+        Pump()
+        Return idx
+    End Function
+
+    <Fact>
+    Public Sub DerivativeAndConvolution_GoToWindowZero()
+        Dim main As MdiMain = Main001()
+        Dim idx As Integer = Spectrum(main)
+        Answer(Sub() main.TSM_DifferentiateSmooth.PerformClick(), OnForm(Of CalcDiff)(Sub(d) d.Button_Ok.PerformClick()))
+        ' The first derivative rises before the peak and falls after it.
+        Assert.True(BR.raw_data(0)(190) > BR.raw_data(0)(210))
+        BR.graphs(idx).Activate()
+        Pump()
+        Answer(Sub() main.TSM_ConvoluteACFCCF.PerformClick(),
+               OnForm(Of CalcCorr)(Sub(c)
+                                       c.RB_ACF.Checked = True
+                                       c.Button_Ok.PerformClick()
+                                   End Sub), Yes)
+        Dim acf As Integer() = BR.raw_data(0)
+        Dim top As Integer = Enumerable.Range(1, BR.child_property(0).max_chan).OrderByDescending(Function(j) acf(j)).First()
+        Assert.Equal(acf(top - 20), acf(top + 20))
+    End Sub
+
+    <Fact>
+    Public Sub ZoomFlatnessAndLogScale_ChangeTheWindow()
+        Dim main As MdiMain = Main001()
+        Dim idx As Integer = Spectrum(main)
+        Answer(Sub() main.TSM_Disp_Zoom.PerformClick(),
+               OnForm(Of Zoom)(Sub(z)
+                                   z.txt_zoom_from.Text = "150"
+                                   z.txt_zoom_to.Text = "250"
+                                   z.Button_Ok.PerformClick()
+                               End Sub))
+        Dim zoomed As Integer = CInt(main.ActiveMdiChild.Tag)
+        Assert.Equal(150, BR.child_property(zoomed).min_chan)
+        Assert.Equal(250, BR.child_property(zoomed).max_chan)
+        main.TSM_Disp_Flatness.PerformClick()
+        Assert.Equal(zoomed, CInt(BR.hom_windx))
+        Assert.NotEqual("", BR.graphs(zoomed).lbl_info3.Text)
+        main.TSM_Disp_Flatness.PerformClick()
+        main.TSM_Disp_LinLog.PerformClick()
+        Assert.True(BR.child_property(zoomed).Log_Flg)
+    End Sub
+
+    <Fact>
+    Public Sub MarkersStatusBarAndRateMeter_FollowTheMenus()
+        Dim main As MdiMain = Main001()
+        Dim idx As Integer = Spectrum(main)
+        main.TSM_Disp_Markers.PerformClick()
+        Assert.Equal(idx, CInt(BR.mrk_windx))
+        Assert.True(BR.graphs(idx).lbl_mark1.Visible)
+        main.TSM_Disp_Markers.PerformClick()
+        main.TSM_Disp_StatusBar.PerformClick()
+        Assert.False(main.StatusStrip.Visible)
+        main.TSM_Disp_StatusBar.PerformClick()
+        main.TSM_IntTriggerRate.PerformClick()
+        main.TSM_IntDataRate.PerformClick()
+        Assert.Equal({False, True, False}, {main.TSM_IntADCRate.Checked, main.TSM_IntDataRate.Checked, main.TSM_IntTriggerRate.Checked})
+    End Sub
+
+    <Fact>
+    Public Sub OnlineData_ManualRefreshShowsTheRefreshButton()
+        Dim main As MdiMain = Main001()
+        Answer(Sub() main.TSM_Disp_OnLineData.PerformClick(),
+               OnForm(Of OnlineData)(Sub(o)
+                                         o.RBut_Manu.Checked = True
+                                         o.Button_Ok.PerformClick()
+                                     End Sub), CloseMessages)
+        Assert.True(BR.DAT_FLG)
+        Assert.True(main.TSB_Refresh.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub WindowArrangement_TilesTheDataWindows()
+        Dim main As MdiMain = Main001()
+        Spectrum(main)
+        main.TSM_WinVertical.PerformClick()
+        Pump()
+        Dim children As Form() = main.MdiChildren.Where(Function(c) c.Visible).ToArray()
+        Assert.Equal(children.Length, children.Select(Function(c) c.Left).Distinct().Count())
+        main.TSM_WinHorizontal.PerformClick()
+        Pump()
+        Assert.Equal(children.Length, children.Select(Function(c) c.Top).Distinct().Count())
+    End Sub
+
+    <Fact>
+    Public Sub Print_WritesAJobToThePrinter()
+        Dim main As MdiMain = Main001()
+        Spectrum(main)
+        ' cups-pdf writes each job as a PDF into ~/PDF.
+        Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim before As Integer = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
+        Answer(Sub() main.TSM_FilePrint.PerformClick(),
+               OnForm(Of Printing)(Sub(p)
+                                       p.Button_Print.PerformClick()
+                                       DirectCast(p.Controls.Find("Button_Close", True)(0), Button).PerformClick()
+                                   End Sub), CloseMessages)
+        Dim t As DateTime = DateTime.Now.AddSeconds(15)
+        While (If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)) = before AndAlso DateTime.Now < t
+            Pump(200)
+        End While
+        Assert.True(Directory.GetFiles(pdfs).Length > before)
+    End Sub
+
+End Class
