@@ -4,22 +4,11 @@ Imports BR = Solrerex_Applic.Basic_Routines
 
 Public Class AnalysisTests
 
-    ''' <summary>Opens a spectrum file of the given channel values and makes its window the active one.</summary>
-    Private Function Spectrum(ByVal main As MdiMain, ByVal values As IEnumerable(Of Integer)) As Integer
-        Dim file As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "spectrum.egy")
-        IO.File.WriteAllLines(file, {"-1"}.Concat(values.Select(Function(v) v.ToString())))
-        IO.File.WriteAllText(Path.ChangeExtension(file, ".inf"), "test spectrum")
-        Dim idx As Integer = OpenFile(main.TSM_FileOpenDAQ, file)
-        BR.graphs(idx).Activate()
-        Pump()
-        Return idx
-    End Function
-
     <Fact>
     Public Sub SavitzkyGolay_RightPointsLookAhead()
         Dim main As MdiMain = Main001()
         ' A step from 0 to 30 at channel 100.
-        Spectrum(main, Enumerable.Range(1, 200).Select(Function(k) If(k < 100, 0, 30)))
+        OpenSpectrum(main, Enumerable.Range(1, 200).Select(Function(k) If(k < 100, 0, 30)))
         Answer(Sub() main.TSM_Smoothing.PerformClick(),
                OnForm(Of Smooth)(Sub(s)
                                      s.TabControl1.SelectedIndex = 2
@@ -65,14 +54,10 @@ Public Class AnalysisTests
         Pump()
     End Sub
 
-    Private Function Peak() As IEnumerable(Of Integer)
-        Return Enumerable.Range(1, 512).Select(Function(k) CInt(20 + 1000 * Math.Exp(-((k - 200) / 10.0) ^ 2 / 2)))
-    End Function
-
     <Fact>
     Public Sub FitData_PeakFunctionsFindTheCentre()
         Dim main As MdiMain = Main001()
-        Dim idx As Integer = Spectrum(main, Peak())
+        Dim idx As Integer = OpenSpectrum(main, Peak())
         For Each item In {main.TSM_FitGaussianPeak, main.TSM_FitLorentzianPeak, main.TSM_FitGaussLorentz, main.TSM_FitLaplacePeak}
             item.PerformClick()
             Drag(idx, MouseButtons.Right, 150, 250)
@@ -86,7 +71,7 @@ Public Class AnalysisTests
     <Fact>
     Public Sub PeakFinder_ListsThePeaksUpToTheLastChannel()
         Dim main As MdiMain = Main001()
-        Spectrum(main, Enumerable.Range(1, 512).Select(Function(k) CInt(500 + 400 * Math.Sin(2 * Math.PI * k / 32))))
+        OpenSpectrum(main, Enumerable.Range(1, 512).Select(Function(k) CInt(500 + 400 * Math.Sin(2 * Math.PI * k / 32))))
         Dim found As String = Nothing
         Answer(Sub() main.TSM_PeakFinder.PerformClick(),
                OnForm(Of Calc_PeakF)(Sub(pf)
@@ -103,7 +88,7 @@ Public Class AnalysisTests
     <Fact>
     Public Sub Fourier_PeriodicInputPeaksAtItsFrequencyAndPhaseIsShown()
         Dim main As MdiMain = Main001()
-        Dim idx As Integer = Spectrum(main, Enumerable.Range(1, 512).Select(Function(k) CInt(500 + 400 * Math.Sin(2 * Math.PI * k / 32))))
+        Dim idx As Integer = OpenSpectrum(main, Enumerable.Range(1, 512).Select(Function(k) CInt(500 + 400 * Math.Sin(2 * Math.PI * k / 32))))
         Answer(Sub() main.TSM_FourierFFTIFFT.PerformClick(), OnForm(Of Calc_FFTs)(Sub(f) f.Button_Ok.PerformClick()))
         Dim spectrum0 As Integer() = BR.raw_data(0)
         Assert.Equal(16, Enumerable.Range(2, BR.child_property(0).max_chan - 1).OrderByDescending(Function(j) spectrum0(j)).First())
@@ -131,6 +116,30 @@ Public Class AnalysisTests
                                        End Sub))
         Assert.NotNull(image)
         Assert.NotNull(main.ActiveMdiChild)
+    End Sub
+
+    <Fact>
+    Public Sub LatticeSpacing_FromTheMarkedPeak()
+        Dim main As MdiMain = Main001()
+        Dim file As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "saxs.pos")
+        IO.File.WriteAllLines(file, {"-1"}.Concat(Enumerable.Range(1, 512).Select(Function(k) CInt(10 + {160, 210, 260, 310}.Sum(Function(c) 500 * Math.Exp(-((k - c) / 3.0) ^ 2 / 2))).ToString())))
+        IO.File.WriteAllText(Path.ChangeExtension(file, ".inf"), "lamellar")
+        Dim idx As Integer = OpenFile(main.TSM_FileOpenDAQ, file)
+        BR.graphs(idx).Activate()
+        Pump()
+        main.TSM_Disp_Markers.PerformClick()
+        Drag(idx, MouseButtons.Right, 160, 160)
+        Assert.Equal(160, BR.child_property(idx).marker(1))
+        Dim spacing As String = Nothing
+        Answer(Sub() main.TSM_Indexing.PerformClick(),
+               OnForm(Of Indexing)(Sub(ix)
+                                       ix.ComBox_Lattice.SelectedIndex = 0
+                                       ix.ComBox_Order.SelectedIndex = 0
+                                       ix.Button_Ok.PerformClick()
+                                       spacing = ix.lbl_DSpacing.Text
+                                       ix.Button_Cancel.PerformClick()
+                                   End Sub), CloseMessages)
+        Assert.Equal("8.351nm", spacing)
     End Sub
 
 End Class

@@ -4,20 +4,10 @@ Imports BR = Solrerex_Applic.Basic_Routines
 
 Public Class DisplayTests
 
-    Private Function Spectrum(ByVal main As MdiMain) As Integer
-        Dim file As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "peak.egy")
-        IO.File.WriteAllLines(file, {"-1"}.Concat(Enumerable.Range(1, 512).Select(Function(k) CInt(20 + 1000 * Math.Exp(-((k - 200) / 10.0) ^ 2 / 2)).ToString())))
-        IO.File.WriteAllText(Path.ChangeExtension(file, ".inf"), "peak")
-        Dim idx As Integer = OpenFile(main.TSM_FileOpenDAQ, file)
-        BR.graphs(idx).Activate()
-        Pump()
-        Return idx
-    End Function
-
     <Fact>
     Public Sub DerivativeAndConvolution_GoToWindowZero()
         Dim main As MdiMain = Main001()
-        Dim idx As Integer = Spectrum(main)
+        Dim idx As Integer = OpenSpectrum(main, Peak())
         Answer(Sub() main.TSM_DifferentiateSmooth.PerformClick(), OnForm(Of CalcDiff)(Sub(d) d.Button_Ok.PerformClick()))
         ' The first derivative rises before the peak and falls after it.
         Assert.True(BR.raw_data(0)(190) > BR.raw_data(0)(210))
@@ -36,7 +26,7 @@ Public Class DisplayTests
     <Fact>
     Public Sub ZoomFlatnessAndLogScale_ChangeTheWindow()
         Dim main As MdiMain = Main001()
-        Dim idx As Integer = Spectrum(main)
+        Dim idx As Integer = OpenSpectrum(main, Peak())
         Answer(Sub() main.TSM_Disp_Zoom.PerformClick(),
                OnForm(Of Zoom)(Sub(z)
                                    z.txt_zoom_from.Text = "150"
@@ -57,7 +47,7 @@ Public Class DisplayTests
     <Fact>
     Public Sub MarkersStatusBarAndRateMeter_FollowTheMenus()
         Dim main As MdiMain = Main001()
-        Dim idx As Integer = Spectrum(main)
+        Dim idx As Integer = OpenSpectrum(main, Peak())
         main.TSM_Disp_Markers.PerformClick()
         Assert.Equal(idx, CInt(BR.mrk_windx))
         Assert.True(BR.graphs(idx).lbl_mark1.Visible)
@@ -85,7 +75,7 @@ Public Class DisplayTests
     <Fact>
     Public Sub WindowArrangement_TilesTheDataWindows()
         Dim main As MdiMain = Main001()
-        Spectrum(main)
+        OpenSpectrum(main, Peak())
         main.TSM_WinVertical.PerformClick()
         Pump()
         Dim children As Form() = main.MdiChildren.Where(Function(c) c.Visible).ToArray()
@@ -98,7 +88,7 @@ Public Class DisplayTests
     <Fact>
     Public Sub Print_WritesAJobToThePrinter()
         Dim main As MdiMain = Main001()
-        Spectrum(main)
+        OpenSpectrum(main, Peak())
         ' cups-pdf writes each job as a PDF into ~/PDF.
         Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim before As Integer = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)

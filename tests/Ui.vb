@@ -190,4 +190,20 @@ Module Dialogs
             Return True
         End Function
 
+    ''' <summary>Opens a spectrum file of the given channel values and makes its window the active one.</summary>
+    Public Function OpenSpectrum(ByVal main As Solrerex_Applic.MdiMain, ByVal values As IEnumerable(Of Integer)) As Integer
+        Dim file As String = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName, "spectrum.egy")
+        IO.File.WriteAllLines(file, {"-1"}.Concat(values.Select(Function(v) v.ToString())))
+        IO.File.WriteAllText(IO.Path.ChangeExtension(file, ".inf"), "test spectrum")
+        Dim idx As Integer = OpenFile(main.TSM_FileOpenDAQ, file)
+        Solrerex_Applic.Basic_Routines.graphs(idx).Activate()
+        Pump()
+        Return idx
+    End Function
+
+    ''' <summary>512 channels: a Gaussian peak of height 1000 and sigma 10 at channel 200 over 20 counts.</summary>
+    Public Function Peak() As IEnumerable(Of Integer)
+        Return Enumerable.Range(1, 512).Select(Function(k) CInt(20 + 1000 * Math.Exp(-((k - 200) / 10.0) ^ 2 / 2)))
+    End Function
+
 End Module

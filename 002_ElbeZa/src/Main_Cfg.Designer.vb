@@ -88,7 +88,7 @@ Partial Class Main_Cfg
         Me.TSMI_Help.Text = "&Help"
         Me.TSM_About.Text = "&About..."
         '
-        'GroupBox1
+        'GroupBox1: the settings read from the device (no command writes them, so they only show)
         '
         Me.GroupBox1.Controls.Add(Me.ChkBox_Mux)
         Me.GroupBox1.Controls.Add(Me.ChkBox_HVM)
@@ -101,14 +101,17 @@ Partial Class Main_Cfg
         Me.GroupBox1.Size = New System.Drawing.Size(250, 150)
         Me.GroupBox1.Text = "Hardware Settings"
         Me.ChkBox_Mux.AutoSize = True
+        Me.ChkBox_Mux.AutoCheck = False
         Me.ChkBox_Mux.Location = New System.Drawing.Point(12, 22)
         Me.ChkBox_Mux.Name = "ChkBox_Mux"
         Me.ChkBox_Mux.Text = "Multiplexer"
         Me.ChkBox_HVM.AutoSize = True
+        Me.ChkBox_HVM.AutoCheck = False
         Me.ChkBox_HVM.Location = New System.Drawing.Point(12, 45)
         Me.ChkBox_HVM.Name = "ChkBox_HVM"
         Me.ChkBox_HVM.Text = "High-Voltage Module"
         Me.ChkBox_Clock.AutoSize = True
+        Me.ChkBox_Clock.AutoCheck = False
         Me.ChkBox_Clock.Location = New System.Drawing.Point(12, 68)
         Me.ChkBox_Clock.Name = "ChkBox_Clock"
         Me.ChkBox_Clock.Text = "External 32kHz Clock"
@@ -135,10 +138,12 @@ Partial Class Main_Cfg
         Me.GroupBox2.Size = New System.Drawing.Size(200, 70)
         Me.GroupBox2.Text = "Installed Memory"
         Me.RBut_Mem1.AutoSize = True
+        Me.RBut_Mem1.AutoCheck = False
         Me.RBut_Mem1.Location = New System.Drawing.Point(12, 20)
         Me.RBut_Mem1.Name = "RBut_Mem1"
         Me.RBut_Mem1.Text = "512 kByte SRAM"
         Me.RBut_Mem2.AutoSize = True
+        Me.RBut_Mem2.AutoCheck = False
         Me.RBut_Mem2.Location = New System.Drawing.Point(12, 43)
         Me.RBut_Mem2.Name = "RBut_Mem2"
         Me.RBut_Mem2.Text = "1024 kByte SRAM"
@@ -151,10 +156,12 @@ Partial Class Main_Cfg
         Me.GroupBox3.Size = New System.Drawing.Size(200, 70)
         Me.GroupBox3.Text = "External Rate-Meter"
         Me.RBut_ExtRM1.AutoSize = True
+        Me.RBut_ExtRM1.AutoCheck = False
         Me.RBut_ExtRM1.Location = New System.Drawing.Point(12, 20)
         Me.RBut_ExtRM1.Name = "RBut_ExtRM1"
         Me.RBut_ExtRM1.Text = "Total Rate"
         Me.RBut_ExtRM2.AutoSize = True
+        Me.RBut_ExtRM2.AutoCheck = False
         Me.RBut_ExtRM2.Location = New System.Drawing.Point(12, 43)
         Me.RBut_ExtRM2.Name = "RBut_ExtRM2"
         Me.RBut_ExtRM2.Text = "Position Rate"
