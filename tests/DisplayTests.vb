@@ -90,7 +90,7 @@ Public Class DisplayTests
         Dim main As MdiMain = Main001()
         OpenSpectrum(main, Peak())
         ' cups-pdf writes each job as a PDF into ~/PDF.
-        Dim pdfs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim before As Integer = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
         Answer(Sub() main.TSM_FilePrint.PerformClick(),
                OnForm(Of Printing)(Sub(p)
