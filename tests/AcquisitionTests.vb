@@ -22,6 +22,19 @@ Public Class AcquisitionTests
     End Sub
 
     <Fact>
+    Public Sub DemoMode_RestartButtonRestartsTheRun()
+        Dim main As MdiMain = Main001()
+        Answer(Sub() main.TSM_Acqu_Start.PerformClick(), Yes)
+        main.TSM_Acqu_Break.PerformClick()
+        Assert.Equal(2, BR.daq_status)
+        Answer(Sub() main.TSM_Acqu_RestartButton.PerformClick(), Yes)
+        Assert.True(main.TSB_Restart.Visible)
+        main.TSB_Restart.PerformClick()
+        Assert.Equal(1, BR.daq_status)
+        Assert.True(BR.DAQ_FLG)
+    End Sub
+
+    <Fact>
     Public Sub Device_AttachReadsFirmwareMemoryAndHardwareParameters()
         Dim main As MdiMain = Main001(New DeviceFile())
         Assert.True(BR.DEV_FLG)
