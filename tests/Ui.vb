@@ -18,12 +18,20 @@ Module Ui
     ''' 001's main form started anew, as the application framework does, with the given device
     ''' file attached (Nothing: demo mode). The acquisition state of the previous start is cleared.
     ''' </summary>
+    Private shippedIni As String
+
     Public Function Main001(Optional ByVal dev As DeviceFile = Nothing) As Solrerex_Applic.MdiMain
         Dim forms = Solrerex_Applic.My.MyProject.Forms
         If forms.MdiMain.Visible Then forms.MdiMain.Dispose()
         Solrerex_Applic.Basic_Routines.DEV_FLG = False
         Solrerex_Applic.Basic_Routines.DAQ_FLG = False
         Solrerex_Applic.Basic_Routines.daq_status = 0
+        Solrerex_Applic.Basic_Routines.Serial_No = Nothing
+        Solrerex_Applic.Basic_Routines.DAT_FLG = False
+        ' Each start reads the INI as shipped, not as an earlier test's dialogs left it.
+        Dim ini As String = Solrerex_Applic.Basic_Routines.ini_path & "Solrerex.ini"
+        If shippedIni Is Nothing Then shippedIni = IO.File.ReadAllText(ini)
+        IO.File.WriteAllText(ini, shippedIni)
         Environment.SetEnvironmentVariable("USB_DEVICE_FILE", If(dev Is Nothing, Nothing, dev.Path))
         Try
             forms.MdiMain.Show()
