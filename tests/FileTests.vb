@@ -120,4 +120,26 @@ Public Class FileTests
         Assert.Equal(BR.raw_data(0).Skip(1).Take(5), BR.raw_data(again).Skip(1).Take(5))
     End Sub
 
+    <Fact>
+    Public Sub MultiDaq_EndSavesEveryFrame()
+        Dim dev As New DeviceFile()
+        dev.SetValue("C00353AC01FE02", "0103")
+        Dim main As MdiMain = Main001(dev)
+        Dim target As String = Path.Combine(dir, "run")
+        ' The device reports a finished multi-measurement (status 20); the program asks where to save it.
+        dev.SetValue("C00320DF01FE20", "0000000000000000E02E0000F82A00000429000070170000A816000014000000")
+        Answer(Sub()
+                   Dim t As DateTime = DateTime.Now.AddSeconds(15)
+                   While Not File.Exists(target & "_003.egy") AndAlso DateTime.Now < t
+                       Pump(100)
+                   End While
+               End Sub,
+               OnForm(Of File_Select)(Sub(fs) fs.Button_Ok.PerformClick()), FileDialogAnswer(target))
+        Pump()
+        Assert.True(File.Exists(target & ".inf"))
+        Dim frame As String() = File.ReadAllLines(target & "_003.egy")
+        Assert.Equal("-1", frame(0))
+        Assert.Equal("5050", frame(300))
+    End Sub
+
 End Class
