@@ -24,24 +24,28 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
-    Public Sub CalibrateMarker_ReopensWithTheChosenUnit()
+    Public Sub CalibrateMarker_ReopensWithTheChosenUnitAndValue()
         Dim main As MdiMain = Main001()
         Answer(Sub() main.TSM_Set_CalibMarker.PerformClick(),
                OnForm(Of Marker_Cal)(Sub(m)
-                                         m.RB_Wavelen.Checked = True
+                                         m.RB_Energy.Checked = True
                                          m.Button_Ok.PerformClick()
                                      End Sub))
-        Assert.Equal(6, BR.mark_mode)
-        Dim reopened As Boolean = False
+        Assert.Equal(5, BR.mark_mode)
+        Dim unit As Boolean = False
+        Dim value As String = Nothing
         Answer(Sub() main.TSM_Set_CalibMarker.PerformClick(),
                OnForm(Of Marker_Cal)(Sub(m) m.Button_Cancel.PerformClick()))
         Answer(Sub() main.TSM_Set_CalibMarker.PerformClick(),
                OnForm(Of Marker_Cal)(Sub(m)
-                                         reopened = m.RB_Wavelen.Checked
-                                         m.Button_Cancel.PerformClick()
+                                         unit = m.RB_Energy.Checked
+                                         value = m.Text_Egy_Wlen.Text
+                                         m.Button_Ok.PerformClick()
                                      End Sub))
-        Assert.True(reopened)
-        Assert.Equal(6, BR.mark_mode)
+        Assert.True(unit)
+        Assert.Equal("8.048", value)
+        Assert.Equal(5, BR.mark_mode)
+        Assert.Equal(8048, Get_ini_para(BR.ini_path & "Solrerex.ini", 1, "ABSCISSA", "EgyPeak", 100000000, 100))
     End Sub
 
     ''' <summary>Drags with the given mouse button over the plot of a window from one channel to another.</summary>

@@ -113,7 +113,7 @@ Public Class Marker_Cal
         HScB_Dist1.Value = psd_dst1
 
         ' Assigning Text raises TextChanged, so the input guards also run on loaded values.
-        Text_Egy_Wlen.Text = Format(lambda / 1000000, "#0.000000")
+        Text_Egy_Wlen.Text = If(mark_mode = 5, Format(E_Peak / 1000, "##0.000"), Format(lambda / 1000000, "#0.000000"))
         Text_RefPos.Text = Format(ref_pos, "###0")
 
         Select Case mark_mode
