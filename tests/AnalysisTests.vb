@@ -4,6 +4,11 @@ Imports BR = Solrerex_Applic.Basic_Routines
 
 Public Class AnalysisTests
 
+    ''' <summary>512 channels of 500 + 400 sin(2 pi k / 32): period 32 channels.</summary>
+    Private Function Sine() As IEnumerable(Of Integer)
+        Return Enumerable.Range(1, 512).Select(Function(k) CInt(500 + 400 * Math.Sin(2 * Math.PI * k / 32)))
+    End Function
+
     <Fact>
     Public Sub SavitzkyGolay_RightPointsLookAhead()
         Dim main As MdiMain = Main001()
@@ -75,7 +80,7 @@ Public Class AnalysisTests
     <Fact>
     Public Sub PeakFinder_ListsThePeaksUpToTheLastChannel()
         Dim main As MdiMain = Main001()
-        OpenSpectrum(main, Enumerable.Range(1, 512).Select(Function(k) CInt(500 + 400 * Math.Sin(2 * Math.PI * k / 32))))
+        OpenSpectrum(main, Sine())
         Dim found As String = Nothing
         Answer(Sub() main.TSM_PeakFinder.PerformClick(),
                OnForm(Of Calc_PeakF)(Sub(pf)
@@ -92,7 +97,7 @@ Public Class AnalysisTests
     <Fact>
     Public Sub Fourier_PeriodicInputPeaksAtItsFrequencyAndPhaseIsShown()
         Dim main As MdiMain = Main001()
-        Dim idx As Integer = OpenSpectrum(main, Enumerable.Range(1, 512).Select(Function(k) CInt(500 + 400 * Math.Sin(2 * Math.PI * k / 32))))
+        Dim idx As Integer = OpenSpectrum(main, Sine())
         Answer(Sub() main.TSM_FourierFFTIFFT.PerformClick(), OnForm(Of Calc_FFTs)(Sub(f) f.Button_Ok.PerformClick()))
         Dim spectrum0 As Integer() = BR.raw_data(0)
         Assert.Equal(16, Enumerable.Range(2, BR.child_property(0).max_chan - 1).OrderByDescending(Function(j) spectrum0(j)).First())

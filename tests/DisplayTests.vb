@@ -97,10 +97,7 @@ Public Class DisplayTests
                                        p.Button_Print.PerformClick()
                                        DirectCast(p.Controls.Find("Button_Close", True)(0), Button).PerformClick()
                                    End Sub), CloseMessages)
-        Dim t As DateTime = DateTime.Now.AddSeconds(15)
-        While (If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)) = before AndAlso DateTime.Now < t
-            Pump(200)
-        End While
+        PumpUntil(Function() If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0) > before)
         Assert.True(Directory.GetFiles(pdfs).Length > before)
     End Sub
 

@@ -107,10 +107,7 @@ Public Class FileTests
         Dim target As String = Path.Combine(dir, "calc")
         Answer(Sub()
                    main.TSM_FileSaveAs.PerformClick()
-                   Dim t As DateTime = DateTime.Now.AddSeconds(10)
-                   While Not File.Exists(target & ".acd") AndAlso DateTime.Now < t
-                       Pump(100)
-                   End While
+                   PumpUntil(Function() File.Exists(target & ".acd"), 10)
                End Sub,
                OnForm(Of File_Select)(Sub(fs) fs.Button_Ok.PerformClick()), FileDialogAnswer(target))
         Pump()
@@ -128,12 +125,7 @@ Public Class FileTests
         Dim target As String = Path.Combine(dir, "run")
         ' The device reports a finished multi-measurement (status 20); the program asks where to save it.
         dev.SetValue("C00320DF01FE20", "0000000000000000E02E0000F82A00000429000070170000A816000014000000")
-        Answer(Sub()
-                   Dim t As DateTime = DateTime.Now.AddSeconds(15)
-                   While Not File.Exists(target & "_003.egy") AndAlso DateTime.Now < t
-                       Pump(100)
-                   End While
-               End Sub,
+        Answer(Sub() PumpUntil(Function() File.Exists(target & "_003.egy")),
                OnForm(Of File_Select)(Sub(fs) fs.Button_Ok.PerformClick()), FileDialogAnswer(target))
         Pump()
         Assert.True(File.Exists(target & ".inf"))

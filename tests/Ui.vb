@@ -14,6 +14,14 @@ Module Ui
         Loop While DateTime.Now < t
     End Sub
 
+    ''' <summary>Pumps the message loop until the condition holds or the seconds run out.</summary>
+    Public Sub PumpUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 15)
+        Dim t As DateTime = DateTime.Now.AddSeconds(seconds)
+        While Not done() AndAlso DateTime.Now < t
+            Pump(100)
+        End While
+    End Sub
+
     ''' <summary>
     ''' 001's main form started anew, as the application framework does, with the given device
     ''' file attached (Nothing: demo mode). The acquisition state of the previous start is cleared.
