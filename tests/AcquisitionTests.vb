@@ -74,9 +74,15 @@ Public Class AcquisitionTests
     End Sub
 
     <Fact>
-    Public Sub Device_BinChangeInMeasurementSettingsIsSent()
+    Public Sub Device_MeasurementSettingsSendBinsAndMultiplexerShares()
         Dim dev As New DeviceFile()
+        ' A two-detector device: multiplexer flag set, shares 3:1.
+        dev.SetValue("C00332CD01FE05", "F05F28030A")
+        dev.SetValue("C00350AF01FE02", "0301")
         Dim main As MdiMain = Main001(dev)
+        Answer(Sub() main.TSM_Set_Measurement.PerformClick(), OnForm(Of DAQ_Settings)(Sub(d) d.Button_Cancel.PerformClick()))
+        Assert.Equal(1, BR.mux_psd2_active)
+        Assert.Contains("400410EF02FD02 0301", dev.Log())
         Answer(Sub() main.TSM_Set_Measurement.PerformClick(),
                OnForm(Of DAQ_Settings)(Sub(d)
                                            d.RB_PSD1_2k.Checked = True
@@ -84,6 +90,7 @@ Public Class AcquisitionTests
                                        End Sub), Yes)
         Assert.Equal(2048, BR.PSD1_Bins)
         Assert.Contains("400430CF01FE01 34", dev.Log())
+        Assert.True(main.Timer_Refresh.Enabled)
     End Sub
 
     <Fact>

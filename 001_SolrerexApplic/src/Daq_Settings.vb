@@ -394,7 +394,7 @@ Public Class DAQ_Settings
             End If
         End If
         Change_Psd_Time_Cts()
-        mux_psd2_active = HSc_Det2.Value * 10
+        mux_psd2_active = HSc_Det2.Value
     End Sub
 
     Private Sub ChkBox_InpTrg1_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ChkBox_InpTrg1.CheckedChanged

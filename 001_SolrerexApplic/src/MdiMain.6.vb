@@ -339,6 +339,7 @@ Partial Public Class MdiMain
 
         If DEV_FLG Then
             MeasurementSettings()
+            Timer_Refresh.Enabled = True
         End If
 
     End Sub
