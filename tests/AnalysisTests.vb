@@ -66,13 +66,19 @@ Public Class AnalysisTests
     <Fact>
     Public Sub FitData_PeakFunctionsFindTheCentre()
         Dim main As MdiMain = Main001()
-        Dim idx As Integer = OpenSpectrum(main, Peak())
-        For Each item In {main.TSM_FitGaussianPeak, main.TSM_FitLorentzianPeak, main.TSM_FitGaussLorentz, main.TSM_FitLaplacePeak}
+        ' Five times the usual peak: a Log-Normal width slope off by the width no longer converges there.
+        Dim idx As Integer = OpenSpectrum(main, Peak().Select(Function(v) v * 5))
+        Dim symmetric = {main.TSM_FitGaussianPeak, main.TSM_FitLorentzianPeak, main.TSM_FitGaussLorentz, main.TSM_FitLaplacePeak}
+        For Each item In symmetric.Concat({main.TSM_FitLogNormalLeft, main.TSM_FitLogNormRight})
             item.PerformClick()
             Drag(idx, MouseButtons.Right, 150, 250)
             Dim result As String = BR.graphs(idx).lbl_info3.Text
             Dim centre As Double = Double.Parse(Text.RegularExpressions.Regex.Match(result, " at ([0-9.]+)").Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
-            Assert.InRange(centre, 199.5, 200.5)
+            ' The skewed Log-Normal models put their maximum a few channels beside a symmetric peak.
+            Dim tolerance As Double = If(symmetric.Contains(item), 0.5, 5)
+            Assert.InRange(centre, 200 - tolerance, 200 + tolerance)
+            ' The data follow a Gauss peak, so that fit's goodness q is well above 0.
+            If item Is main.TSM_FitGaussianPeak Then Assert.DoesNotContain("q=0.0%", result)
             item.PerformClick()
         Next
     End Sub

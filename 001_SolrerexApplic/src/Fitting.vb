@@ -656,7 +656,7 @@ FIT_OK:
         End If
         ' The series converges quickly for X < Btmp + 1, the continued fraction beyond that.
         If (X < (Btmp + 1)) Then
-            gammq = gamser(Btmp, X, gln)
+            gammq = 1 - gamser(Btmp, X, gln)
         Else
             gammq = gammcf(Btmp, X, gln)
         End If
@@ -895,7 +895,7 @@ FIT_OK:
                         If (Y > 0) Then
                             fct = atry(0) * Exp(-clog * Log(Y) ^ 2)
                             dYda(1) = 2 * fct * clog * Log(Y) * (rho ^ 2 - 1) / (atry(2) * (rho * Y))
-                            dYda(2) = dYda(1) * (i - atry(1))
+                            dYda(2) = dYda(1) * X
                         Else
                             fct = 0 : dYda(1) = 0 : dYda(2) = 0
                         End If
