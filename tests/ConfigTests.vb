@@ -77,10 +77,16 @@ Public Class ConfigTests
                    Sub(f)
                        Dim sn As SerialNo = DirectCast(f, SerialNo)
                        Assert.Equal("2612", sn.txt_SN_date.Text)
+                       sn.cmb_gas_cfg.SelectedIndex = 1 : sn.cmb_MEM_cfg.SelectedIndex = 1 : sn.cmb_HV_cfg.SelectedIndex = 2
                        sn.cmd_create.PerformClick()
                        sn.cmd_transfer.PerformClick()
+                       Assert.Matches("^4004966902FD10 0{16}\d{4}01001120\d{4}$", dev.Log()(2))
+                       ' With the written number as the device's reply, Read S/N shows the same choices.
+                       dev.SetValue("C00343BC02FD10", dev.Log()(2).Split(" "c)(1))
+                       sn.cmb_gas_cfg.SelectedIndex = 0 : sn.cmb_MEM_cfg.SelectedIndex = 0 : sn.cmb_HV_cfg.SelectedIndex = 0
+                       sn.cmd_receive.PerformClick()
+                       Assert.Equal({1, 1, 2}, {sn.cmb_gas_cfg.SelectedIndex, sn.cmb_MEM_cfg.SelectedIndex, sn.cmb_HV_cfg.SelectedIndex})
                    End Sub)
-        Assert.Matches("^4004966902FD10 0{16}\d{4}0100000[0-2]\d{4}$", dev.Log()(2))
     End Sub
 
     <Fact>

@@ -111,8 +111,8 @@ Public Class SerialNo
         txt_SN_date.Text = Mid(CStr(yr), 3, 2).PadLeft(2, "0"c) & CStr(wkno).PadLeft(2, "0"c)
 
         txt_SN_article.Text = Format(100 + (cmb_dev_type.SelectedIndex), "0000")
-        ' Trigger goes to hundreds, memory to tens, HV to units; e.g. 1, 0, 2 gives "0102".
-        txt_SN_type.Text = Format((cmb_gas_cfg.SelectedIndex * 100) + (cmb_MEM_cfg.SelectedIndex * 10) + (cmb_HV_cfg.SelectedIndex * 1), "0000")
+        ' Trigger goes to thousands, memory to hundreds, HV to tens (digits 25-27, as read back); e.g. 1, 0, 2 gives "1020".
+        txt_SN_type.Text = Format((cmb_gas_cfg.SelectedIndex * 1000) + (cmb_MEM_cfg.SelectedIndex * 100) + (cmb_HV_cfg.SelectedIndex * 10), "0000")
 
         ' Every value 1 to 1009 stays four digits; 1 gives "8464", 1009 gives "8928".
         txt_SN_inc.Text = Format(CInt(lbl_inc_no.Text) Xor 8465, "0000")       'Bitmuster invertieren!!!
