@@ -66,8 +66,9 @@ Public Class AnalysisTests
     <Fact>
     Public Sub FitData_PeakFunctionsFindTheCentre()
         Dim main As MdiMain = Main001()
-        ' Five times the usual peak: a Log-Normal width slope off by the width no longer converges there.
-        Dim idx As Integer = OpenSpectrum(main, Peak().Select(Function(v) v * 5))
+        ' Five times the usual peak without its background: a Log-Normal width slope off by the width
+        ' no longer converges there, and the Gauss fit is close enough for gammq's series branch.
+        Dim idx As Integer = OpenSpectrum(main, Peak().Select(Function(v) (v - 20) * 5))
         Dim symmetric = {main.TSM_FitGaussianPeak, main.TSM_FitLorentzianPeak, main.TSM_FitGaussLorentz, main.TSM_FitLaplacePeak}
         For Each item In symmetric.Concat({main.TSM_FitLogNormalLeft, main.TSM_FitLogNormRight})
             item.PerformClick()
@@ -77,8 +78,8 @@ Public Class AnalysisTests
             ' The skewed Log-Normal models put their maximum a few channels beside a symmetric peak.
             Dim tolerance As Double = If(symmetric.Contains(item), 0.5, 5)
             Assert.InRange(centre, 200 - tolerance, 200 + tolerance)
-            ' The data follow a Gauss peak, so that fit's goodness q is well above 0.
-            If item Is main.TSM_FitGaussianPeak Then Assert.DoesNotContain("q=0.0%", result)
+            ' The data follow a Gauss peak, so that fit's goodness q is near 1.
+            If item Is main.TSM_FitGaussianPeak Then Assert.Contains("q=100.0%", result)
             item.PerformClick()
         Next
     End Sub
