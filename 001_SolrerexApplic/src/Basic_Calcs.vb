@@ -27,7 +27,7 @@ Module Basic_Calcs
     Dim dummy_data() As Integer = raw_data(win_idx)
 
     For i = 1 To (max_x - min_x) - 1
-      calc_Data(i) = (dummy_data(min_x + i + 1) - (dummy_data(min_x + i - 1) / 2))
+      calc_Data(i) = (dummy_data(min_x + i + 1) - dummy_data(min_x + i - 1)) / 2
     Next i
     For i = 0 To max_x - min_x
       Calculated(i) = CInt(calc_Data(i))
@@ -51,7 +51,7 @@ Module Basic_Calcs
       child_property(0).min_chan = child_property(idx).min_chan
       child_property(0).min_y = tmp_min
       child_property(0).max_y = tmp_max
-      child_property(0).sum_cts = CSng(sum_diff_cts + (tmp_min * (max_x - min_x + 1)))
+      child_property(0).sum_cts = CSng(sum_diff_cts)
       child_property(0).calc_mode = 7
 
       Calc_Counter += 1I
