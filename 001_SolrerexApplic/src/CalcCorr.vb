@@ -90,14 +90,15 @@ Public Class CalcCorr
                     IRF_Norm = RefData_ymax
                 End If
 
+                Dim ref_keep() As Int32 = ref_data
                 ' for convolution (realy the CRC*) the data must be flipped
                 If RB_Convolute.Checked Then
                     ReDim dat_array(RefData_xmax)
                     For i = 1 To RefData_xmax
                         dat_array(i) = ref_data(RefData_xmax - i + 1)
                     Next
-                    ' The module-level ref_data is replaced, so the reversed order stays for every
-                    ' later calculation on the same loaded data.
+                    ' The module-level ref_data is replaced for this calculation only; the loaded
+                    ' order is put back afterwards.
                     ref_data = dat_array
                 End If
 
@@ -107,7 +108,7 @@ Public Class CalcCorr
                     ReDim y_data(2 * RefData_xmax)                      ' for loaded data                   
                     ReDim Preserve ref_data(2 * RefData_xmax)              ' bigger lenght 
                     For i = 1 To RefData_xmax
-                        If i < range Then
+                        If i <= range Then
                             x_data(i) = (raw_data(nx)(i + minx - 1)) / Norm
                         Else
                             x_data(i) = 0
@@ -115,7 +116,7 @@ Public Class CalcCorr
                         k = k + 1
                         ' k starts at 0 here because the ACF branch does not run in the same call.
                         ' So k tracks i from 1 to RefData_xmax.
-                        If k > range Then ref_data(k) = 0                     ' fill Ref.array with 0 if wider than x-window
+                        If k > RefData_xmax Then ref_data(k) = 0              ' fill Ref.array with 0 if wider than x-window
                     Next
                     Correlation.CrossCorrelate(1, RefData_xmax, IRF_Norm, x_data, y_data)
 
@@ -155,8 +156,10 @@ Public Class CalcCorr
                     Next
                     child_property(0).max_chan = 2 * range
                 End If
+                ref_data = ref_keep
             Else
                 MsgBox("Maximum value of data is Zero!", MsgBoxStyle.Exclamation, " Invalid Data")
+                Exit Sub
             End If
         End If
 
