@@ -89,6 +89,8 @@ Public Class Calc_PeakF
             x_pos = CInt((peak_pos(i) - min_x) * X_scaler)
             DC.DrawLine(tmp_pen, x_pos, 0, x_pos, height)
         Next
+        tmp_pen.Dispose()
+        DC.Dispose()
 
         If Not Switch Then graphs(windx).Refresh()
 
