@@ -57,9 +57,9 @@ Public Class FitParameter
         ' Setting Checked fires RB_GaussLor_CheckedChanged only if the button was not already
         ' checked, so the preview may be drawn twice here.
         RB_GaussLor.Checked = True
-        ' Case 6 shares the Gauss/Lorentz branch of FitCurvePlot, which takes the mix from
+        ' Case 3 shares the Gauss/Lorentz branch of FitCurvePlot, which takes the mix from
         ' whichever of the three buttons is checked, so this plots the slider's mix.
-        Function_Idx = 6
+        Function_Idx = 3
         FitCurvePlot()
     End Sub
 
@@ -150,7 +150,8 @@ Public Class FitParameter
     Private Sub FitShowEquation()
         ' CurrentDirectory is the process working directory, which can differ from the program
         ' folder, and the gif files are looked up there. New Bitmap throws if the file cannot be
-        ' opened. Function_Idx values without a case (0, 12) leave the path as the bare folder.
+        ' opened. Function_Idx values without a case (0, 12) leave the path as the bare folder and
+        ' the box empty.
         Dim pic_path As String = Environment.CurrentDirectory & IO.Path.DirectorySeparatorChar
         ' The white background and Refresh wipe any curve drawn through CreateGraphics before the
         ' image is assigned.
@@ -180,8 +181,14 @@ Public Class FitParameter
             Case 11 'Extreme Value R
                 pic_path &= "extr_rgt.gif"
         End Select
-        Dim mapimg As New Bitmap(pic_path)
-        pic_graf.Image = mapimg
+        Dim oldImg As Image = pic_graf.Image
+        If pic_path.EndsWith(IO.Path.DirectorySeparatorChar) Then
+            pic_graf.Image = Nothing
+        Else
+            Dim mapimg As New Bitmap(pic_path)
+            pic_graf.Image = mapimg
+        End If
+        If oldImg IsNot Nothing Then oldImg.Dispose()
     End Sub
 
     ''' <summary>
