@@ -39,7 +39,7 @@ Public Class GenCalc
                         For x = min_x To max_x
                             ' Bins stay 0 while slope or offset is zero.
                             If (slope <> 0) And (ampl <> 0) Then
-                                value(x) = CSng(raw_data(windx)(x) / slope / x + raw_data(windx)(x) / ampl)
+                                value(x) = CSng(raw_data(windx)(x) / (slope * x + ampl))
                                 ' CInt rounds halves to even and raises an overflow outside the
                                 ' Integer range; the Catch below reports it.
                                 If c_ymax < value(x) Then c_ymax = CInt(value(x))
@@ -48,8 +48,12 @@ Public Class GenCalc
                         Next
                     ElseIf RB_File.Checked = True Then
                         For x = min_x To max_x
-                            ' The +1 keeps a reference bin of zero from becoming the divisor.
-                            value(x) = CSng(CDbl(raw_data(windx)(x)) / CDbl(ref_data(x) + 1))
+                            ' The +1 keeps a bin of zero from becoming the divisor.
+                            If CBox_Reverse.Checked = True Then
+                                value(x) = CSng(CDbl(ref_data(x)) / CDbl(raw_data(windx)(x) + 1))
+                            Else
+                                value(x) = CSng(CDbl(raw_data(windx)(x)) / CDbl(ref_data(x) + 1))
+                            End If
                             If c_ymax < value(x) Then c_ymax = CInt(value(x))
                             If c_ymin > value(x) Then c_ymin = CInt(value(x))
                         Next
@@ -77,7 +81,11 @@ Public Class GenCalc
                         Next
                     ElseIf RB_File.Checked = True Then
                         For x = min_x To max_x
-                            value(x) = raw_data(windx)(x) - ref_data(x)
+                            If CBox_Reverse.Checked = True Then
+                                value(x) = ref_data(x) - raw_data(windx)(x)
+                            Else
+                                value(x) = raw_data(windx)(x) - ref_data(x)
+                            End If
                             If c_ymax < value(x) Then c_ymax = CInt(value(x))
                             If c_ymin > value(x) Then c_ymin = CInt(value(x))
                         Next
@@ -113,11 +121,12 @@ Public Class GenCalc
                     ' draw lines
                     g.DrawLine(Pens.Red, x_min, maxheight - y_min, x_max, maxheight - y_max)
                 Next
-                g.Dispose()
 
             Catch ex As Exception
                 Beep()
                 MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Basic Calculation Error")
+            Finally
+                g.Dispose()
             End Try
         End With
     End Sub
@@ -229,6 +238,7 @@ Public Class GenCalc
             ToolTip1.SetToolTip(RB_Division, "Division: Raw-Data / Loaded-Data")
             ToolTip1.SetToolTip(RB_Subtract, "Subtraction: Raw-Data - Loaded-Data")
         End If
+        If Button_Preview.Text = "&Hide" Then Call Preview()
     End Sub
 
     Private Sub HScB_Slope_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HScB_Slope.ValueChanged
