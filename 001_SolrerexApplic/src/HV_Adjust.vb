@@ -91,8 +91,10 @@ Public Class HV_Adjust
 
                     If temp_string <> USBMsg_NoHW And temp_string.Length = 4 Then ' in case no response from USB close the form
                         hv_act = CInt(((UInt16.MaxValue - CInt("&h" & temp_string)) * max_pwm))
+                        If hv_act > max_hv Then hv_act = max_hv
                     Else
                         Me.Dispose()
+                        Exit Sub
                     End If
 
                     If hv_act > (max_hv * 0.9) Then
@@ -117,16 +119,18 @@ Public Class HV_Adjust
 
                 End While
 
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, " Exceptional Error in 'HV-Adjust'")
+        Finally
+            If Not Me.IsDisposed Then
                 Button_Off.Enabled = True
                 Button_Close.Enabled = True
                 Button_Set.Enabled = True
 
                 Me.Cursor = Cursors.Default
-
             End If
-
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, " Exceptional Error in 'HV-Adjust'")
         End Try
     End Sub
 
@@ -235,6 +239,7 @@ Public Class HV_Adjust
             GET_HV_ACT = "C003718E01FE02" ' request command get high-voltage
             SET_NEW_HV = "4004708F01FE02" ' request command set new high-voltage
             get_hv = "4004718E01FE02"
+            hv_set = HSC_hvs1.Value
 
 
             If hv_act <> hv_set Then Call Adj_HighVoltage(1)
@@ -248,6 +253,7 @@ Public Class HV_Adjust
             GET_HV_ACT = "C003718E02FD02" ' request command get high-voltage
             SET_NEW_HV = "4004708F02FD02" ' request command set new high-voltage
             get_hv = "4004718E02FD02"
+            hv_set = HSC_hvs2.Value
 
 
             If hv_act <> hv_set Then Call Adj_HighVoltage(2)
