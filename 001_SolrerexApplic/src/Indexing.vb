@@ -134,6 +134,8 @@ Public Class Indexing
             End If
 
         Next
+        data_pen.Dispose()
+        draw_area.Dispose()
     End Sub
 
 
@@ -157,7 +159,7 @@ Public Class Indexing
                 Dim Line As String
                 Dim Splitted() As String
                 Dim lines As Integer
-                Dim reader As StreamReader = New StreamReader(LatticePath)          ' open existing data file   
+                Using reader As StreamReader = New StreamReader(LatticePath)          ' open existing data file   
                 Line = reader.ReadLine()                                            ' read the first line
 
                 While Line IsNot Nothing
@@ -182,6 +184,7 @@ Public Class Indexing
                     Line = reader.ReadLine()                                        'next line
                 End While
                 reader.Close()                                                      ' close the file
+                End Using
                 ' Trims the lattice dimension to the number of lines read.
                 ReDim Preserve Indices(8, lines)
                 Return True
@@ -236,7 +239,7 @@ Public Class Indexing
                 Text_Egy_Wlen.SelectionStart = Text_Egy_Wlen.TextLength
             End If
             If IsNumeric(Text_Egy_Wlen.Text) = True Then
-                If CSng(Text_Egy_Wlen.Text) > 5000000 Then
+                If CSng(Text_Egy_Wlen.Text) * 1000000 > 5000000 Then
                     Beep()
                     Text_Egy_Wlen.Text = Mid(Text_Egy_Wlen.Text, 1, Text_Egy_Wlen.TextLength - 1)
                     Text_Egy_Wlen.SelectionStart = Text_Egy_Wlen.TextLength
@@ -290,7 +293,7 @@ Public Class Indexing
             lbl_DSpacing.Text = Format(Const_D, "#0.000") & "nm"                            ' calculated
         End If
         ToolTip1.SetToolTip(lbl_PSD1_Offset, "Resulting Position of Primary-Beam: #" & R_Dist.ToString)
-        ToolTip1.SetToolTip(lbl_DSpacing, Format(Const_D, "#0.000") & "Å")
+        ToolTip1.SetToolTip(lbl_DSpacing, Format(Const_D * 10 * If(InStr(ComBox_Lattice.Text, "hex") > 0, Const_Triag, 1), "#0.000") & "Å")
 
         s = "Periodic calibrants commonly used in SAXS labs:" & vbCrLf
         s &= "   silver stearate (d = 48.68 Å unsmeared)" & vbCrLf
