@@ -44,8 +44,8 @@ Module Lattice
 
         ' 57.2957... is 180/π, so this angle is in degrees.
         angle = CSng((det1_offset / 1000.0#) + (57.29577951308232# * Math.Atan((marker_pos - (PSD_Range / 2.0#)) * m_value)))
-        dev_value = CSng((angle * Math.PI) / 180.0# / 2.0# / Math.Sqrt(CDbl(coeff(order_idx, lattice_idx))))
-        Bragg_Value = CSng(lambda / (2000000 * Math.Sin(dev_value)))
+        dev_value = CSng((angle * Math.PI) / 180.0# / 2.0#)
+        Bragg_Value = CSng((Math.Sqrt(coeff(order_idx, lattice_idx)) * lambda) / (2000000 * Math.Sin(dev_value)))
 
       Case 3
 
