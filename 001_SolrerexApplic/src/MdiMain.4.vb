@@ -466,7 +466,7 @@ Partial Public Class MdiMain
             Delay(200)
 
             'Kopf: Anzahl Blöcke, Prüfsumme, Anzahl Bytes
-            blocks = CInt((byte_cnt + 7) / 64 + (byte_cnt + 7) / Fix(byte_cnt + 7))
+            blocks = CInt((byte_cnt + 7) \ 64 + (byte_cnt + 7) / Fix(byte_cnt + 7))
             Dim blocks_hex As String = Hex(blocks).PadLeft(4, "0"c)
             checksum_hex = Hex(checksum).PadLeft(4, "0"c)
             count_hex = Hex(byte_cnt - 1).PadLeft(8, "0"c)
@@ -505,9 +505,9 @@ Partial Public Class MdiMain
 
                 'letzter Block mit restlichen Bytes
                 block = ""
-                ' After the 64-byte inner loop j is 65, so the final block starts at cnt + 1 and
+                ' The final block starts at cnt + 1 and
                 ' runs through byte_cnt.
-                For i = cnt + j - 64 To byte_cnt
+                For i = cnt + 1 To byte_cnt
                     block &= hex_bytes(i)
                 Next
                 ' The last two command characters carry the byte count of this block as two hex
@@ -532,6 +532,7 @@ Partial Public Class MdiMain
             End If
 
         Catch ex As Exception
+            sr.Close()
             My.Forms.DLGFirmware.Close()
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, " FW-Update Error")
         End Try
