@@ -90,7 +90,7 @@ Partial Public Class MdiMain
                 Exit Sub
             End If
         Catch ex As Exception
-            MsgBox(ex.InnerException.Message.ToString, _
+            MsgBox(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message).ToString, _
                     MsgBoxStyle.Exclamation, _
                     "Get Firmware String Error")
             TSS_lbl_info.Text = "No response from Hardware! "
@@ -163,7 +163,7 @@ Partial Public Class MdiMain
                 DEV_FLG = False
             End If
         Catch ex As Exception
-            MsgBox(ex.InnerException.Message.ToString, _
+            MsgBox(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message).ToString, _
             MsgBoxStyle.Exclamation, _
             " Get Serial-Memory Status")
         End Try
@@ -485,7 +485,7 @@ Partial Public Class MdiMain
             End If
 
         Catch ex As Exception
-            MsgBox(ex.InnerException.Message.ToString, _
+            MsgBox(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message).ToString, _
                     MsgBoxStyle.Exclamation, _
                     " Get INI-Start-Up")
         End Try
@@ -541,7 +541,7 @@ Partial Public Class MdiMain
             End If
 
         Catch ex As Exception
-            MsgBox(ex.InnerException.Message.ToString, _
+            MsgBox(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message).ToString, _
                     MsgBoxStyle.Exclamation, _
                     " Get INI-Parameter")
         End Try
@@ -876,7 +876,7 @@ Partial Public Class MdiMain
             Else
                 MsgBox("Do not save same data type again!" & vbCrLf & _
                        "Click on the corresponding Data-Window for activation.", _
-                        MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Information + MsgBoxStyle.YesNo, _
+                        MsgBoxStyle.Information, _
                         " Warning Save")
             End If
         End If
