@@ -198,7 +198,10 @@ Partial Public Class MdiMain
             ' Indexing needs SAXS data (data_typ 2) and an active marker. For child 0 the user is
             ' asked to save first.
             If child_property(actual).data_typ = 2 Then
-                If actual = 0 Then Check4Save("Start Calculation")
+                If actual = 0 AndAlso Not Check4Save("Start Calculation") Then
+                    Timer_Refresh.Enabled = True
+                    Exit Sub
+                End If
                 If TSM_Disp_Markers.Checked = True Then
                     Indexing.ShowDialog(Me)
                 Else
@@ -481,6 +484,8 @@ Partial Public Class MdiMain
                 ' The 500 ms wait happens only if the board acknowledged the reset.
                 If (USB_Ctrl_Trans(InStr, String.Empty) = USBMsg_Ok) Then Thread.Sleep(500)
                 Cursor = Cursors.Default
+            Else
+                Timer_Refresh.Enabled = True
             End If
         End If
 
