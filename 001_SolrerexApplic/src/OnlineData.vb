@@ -2,10 +2,12 @@ Public Class OnlineData
 
 
     Private Ref_Rate As Integer
+    Private Start_DAT_FLG As Boolean
 
     Private Sub OnlineData_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         '**********************************
         Ref_Rate = MdiMain.Timer_Refresh.Interval
+        Start_DAT_FLG = DAT_FLG
         ' The trackbar runs from 10 to 100, so the timer interval must lie between 100 and 1000 ms
         ' or this assignment throws; 500 ms gives 50.
         TB_RefRate.Value = CInt((Ref_Rate / 10))  'Scroll.Interval'.Value
@@ -92,6 +94,7 @@ Public Class OnlineData
 
     Private Sub Button_Cancel_Click(sender As System.Object, e As System.EventArgs) Handles Button_Cancel.Click
         '*********************************************************************************************
+        DAT_FLG = Start_DAT_FLG
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Dispose()
     End Sub
