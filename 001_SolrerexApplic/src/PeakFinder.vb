@@ -66,6 +66,9 @@ Module PeakFinder
                         If tmploc_dat(ii) = 0 Then
                             IsOK = False
                         End If
+                    Else
+                        tmploc_dat(ii) = 0
+                        IsOK = False
                     End If
                 Next ii
                 Fitting.Fit_Line(mymax + 1, mymax + pwidth / 2, tmploc_dat, IsOK, chisq, par0, par1, sigma_par0, sigma_par1, corr)
@@ -85,11 +88,13 @@ Module PeakFinder
                             loc_dat(ii) = 0
                         End If
                     Next ii
+                Else
+                    loc_dat(mymax) = 0
                 End If
             End If
             mymax = 0
             test_max = 0
-            For ii = 0 To ((pwidth / 2) - 1)
+            For ii = 0 To CInt(pwidth / 2) - 1
                 tmploc_dat(ii) = 0
             Next ii
         Next iii
