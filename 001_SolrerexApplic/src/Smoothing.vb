@@ -292,9 +292,10 @@ End Function
         For i = 0 To x_max - x_min
             ' minimum starts at 0, so it is never positive. Shifting by its magnitude makes every
             ' output non-negative.
-            If CInt(calc_data(i)) < minimum Then minimum = CInt(calc_data(i))
-            If calc_data(i) > Int32.MaxValue Then
+            If calc_data(i) >= Int32.MaxValue OrElse calc_data(i) < Int32.MinValue Then
                 SUCCESS = False
+            ElseIf CInt(calc_data(i)) < minimum Then
+                minimum = CInt(calc_data(i))
             End If
         Next i
 
