@@ -18,7 +18,7 @@ Public Class Zoom
             ' focus to OK.
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then e.Handled = True 'nur Ziffern und/oder Table
             ' Caps entry at four digits; Backspace skips all these checks.
-            If txt_zoom_from.Text.Length > 3 Then e.Handled = True
+            If txt_zoom_from.Text.Length - txt_zoom_from.SelectionLength > 3 Then e.Handled = True
         End If
     End Sub
     Private Sub txt_to_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_zoom_to.GotFocus
@@ -30,7 +30,7 @@ Public Class Zoom
         If Asc(e.KeyChar) <> 8 Then
             If Asc(e.KeyChar) = 9 Then Button_Ok.Focus()
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then e.Handled = True
-            If txt_zoom_to.Text.Length > 3 Then e.Handled = True
+            If txt_zoom_to.Text.Length - txt_zoom_to.SelectionLength > 3 Then e.Handled = True
         End If
     End Sub
     Private Sub Zoom_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
