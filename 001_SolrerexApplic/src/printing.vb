@@ -114,6 +114,7 @@ Public Class Printing
         Dim RD As Random = New Random() 'Für Zufallswerte
         Dim Pr As New Pen(Color.Black, 1) 'Stift für Rahmen und Ticks
         Dim Grid As New Pen(Color.Gray, 1) 'Stift für Gitterlinien
+        Dim LblFont As New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter) 'Schrift für Achsenbeschriftung
         Dim G As Graphics = e.Graphics 'Holt Grafikmodul
         Dim page_nr As Integer = 0
         Dim TD As Date = Now()
@@ -201,7 +202,7 @@ Public Class Printing
                 ' about 0.977, so XD = 6 + 30 = 36.
                 XD = CInt(i / scale_x) + 30
 
-                y_factor = Y_height / scale_y
+                y_factor = (Y_height - MGN) / scale_y
 
                 XS = e.MarginBounds.X + XD
                 XE = X_width + e.MarginBounds.X
@@ -210,13 +211,13 @@ Public Class Printing
                 YE = Y_height + e.MarginBounds.Y - MGN
 
                 If Log_Flg Then
-                    ' ln(full scale) maps onto the printable height.
-                    scale_ylog = Y_height / Math.Log(scale_y)
+                    ' The decades of max_y map onto the frame height.
+                    scale_ylog = (Y_height - MGN) / (Len(child_property(child).max_y.ToString) * Math.Log(10))
                 End If
                 ' Recomputed over the frame width now that XD is known.
                 scale_x = (XE - XS) / (max_ch - min_ch + 1)
                 ' The curve starts from channel min_ch - 1, so that index must exist in raw_data.
-                Y0 = CInt((scale_y - raw_data(display_index)(min_ch - 1)) * y_factor) + e.MarginBounds.Y - MGN
+                Y0 = CInt((scale_y - raw_data(display_index)(min_ch - 1)) * y_factor) + e.MarginBounds.Y
                 G.DrawLine(Pr, XS, YS, XE, YS) 'oberer Rahmen
                 G.DrawLine(Pr, XS, YE, XE, YE) 'unterer Rahmen
                 G.DrawLine(Pr, XS, YS, XS, YE) 'links Rahmen
@@ -233,7 +234,7 @@ Public Class Printing
                         YT = e.MarginBounds.Y + CInt(((Y_height - MGN) * (c_s - c_r)) / c_s)
                         'Tick
                         G.DrawLine(Pr, XS - i, YT, XS, YT)
-                        G.DrawString(scale_text, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, XS - (i * 4) - (Len(scale_text) * 6), YT - i)
+                        G.DrawString(scale_text, LblFont, Brushes.Black, XS - (i * 4) - (Len(scale_text) * 6), YT - i)
                         'Gitterlinien
                         If Chk_Grid.Checked = True Then
                             G.DrawLine(Grid, XS, YT, XE, YT)
@@ -248,7 +249,7 @@ Public Class Printing
                         YT = e.MarginBounds.Y + CInt(((Y_height - MGN) * c_r) / 8)
                         'Tick
                         G.DrawLine(Pr, XS - i, YT, XS, YT)
-                        G.DrawString(scale_text, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, XS - (i * 4) - (Len(scale_text) * 6), YT - i)
+                        G.DrawString(scale_text, LblFont, Brushes.Black, XS - (i * 4) - (Len(scale_text) * 6), YT - i)
                         'Gitterlinien
                         If Chk_Grid.Checked = True Then
                             G.DrawLine(Grid, XS, YT, XE, YT)
@@ -273,7 +274,7 @@ Public Class Printing
                             Y1 = YE
                         End If
                     Else
-                        Y1 = CInt((scale_y - raw_data(display_index)(c_r)) * y_factor) + e.MarginBounds.Y - MGN
+                        Y1 = CInt((scale_y - raw_data(display_index)(c_r)) * y_factor) + e.MarginBounds.Y
                     End If
 
                     ' Counts above full scale are clipped to the top frame; there is no lower
@@ -288,7 +289,7 @@ Public Class Printing
                         If Chk_Grid.Checked = True Then
                             G.DrawLine(Grid, X1, YS, X1, YE)
                         End If
-                        G.DrawString(c_r.ToString, New Font("Arial", 4, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, X1 - (Len(c_r.ToString) * 6), YE + i)
+                        G.DrawString(c_r.ToString, LblFont, Brushes.Black, X1 - (Len(c_r.ToString) * 6), YE + i)
                     End If
 
                     Y0 = Y1
@@ -323,6 +324,9 @@ Public Class Printing
             Case Else
         End Select
 
+        LblFont.Dispose()
+        Grid.Dispose()
+        Pr.Dispose()
     End Sub 'PrintDocument1_PrintPage
 
     Private Sub Combo_Resolution_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo_Resolution.SelectedIndexChanged
@@ -356,12 +360,18 @@ Public Class Printing
       ByVal sender As System.Object,
       ByVal e As System.EventArgs) Handles _
       Button_PageLayout.Click
-        ' Every opening multiplies all four margins by 2.54 and rounds, e.g. 100 becomes 254.
-        PageSetupDialog1.PageSettings.Margins.Left = CInt(PageSetupDialog1.PageSettings.Margins.Left * 2.54)
-        PageSetupDialog1.PageSettings.Margins.Top = CInt(PageSetupDialog1.PageSettings.Margins.Top * 2.54)
-        PageSetupDialog1.PageSettings.Margins.Right = CInt(PageSetupDialog1.PageSettings.Margins.Right * 2.54)
-        PageSetupDialog1.PageSettings.Margins.Bottom = CInt(PageSetupDialog1.PageSettings.Margins.Bottom * 2.54)
-        PageSetupDialog1.ShowDialog()
+        Dim old_margins As Margins = CType(PageSetupDialog1.PageSettings.Margins.Clone(), Margins)
+        ' On a metric locale every opening multiplies all four margins by 2.54 and rounds, e.g. 100
+        ' becomes 254.
+        If System.Globalization.RegionInfo.CurrentRegion.IsMetric Then
+            PageSetupDialog1.PageSettings.Margins.Left = CInt(PageSetupDialog1.PageSettings.Margins.Left * 2.54)
+            PageSetupDialog1.PageSettings.Margins.Top = CInt(PageSetupDialog1.PageSettings.Margins.Top * 2.54)
+            PageSetupDialog1.PageSettings.Margins.Right = CInt(PageSetupDialog1.PageSettings.Margins.Right * 2.54)
+            PageSetupDialog1.PageSettings.Margins.Bottom = CInt(PageSetupDialog1.PageSettings.Margins.Bottom * 2.54)
+        End If
+        If PageSetupDialog1.ShowDialog() <> DialogResult.OK Then
+            PageSetupDialog1.PageSettings.Margins = old_margins
+        End If
         Call RefreshMe()
     End Sub 'Button_PageLayout_Click
 
