@@ -39,7 +39,7 @@ Public Class ADC_Test
         Dim Data_rx_len As Integer
 
         Dim Data_buf_16 As String
-        Dim buf_len As Byte
+        Dim buf_len As Integer
         Dim buf_hex As String
 
         Data_tx = "C003906F01FE02"
@@ -84,7 +84,7 @@ Public Class ADC_Test
 
                 lbl_buf_len.Text = Data_rx.Length
                 ' This shows the last eight characters of the reply.
-                lbl_ADC_digval.Text = Mid(Data_rx, Data_rx.Length - 7, Data_rx.Length)
+                lbl_ADC_digval.Text = Mid(Data_rx, Math.Max(1, Data_rx.Length - 7), Data_rx.Length)
             End If
         End If
     End Sub
