@@ -7,10 +7,13 @@ Public Class ChgLogin
             New_Pwd = txt_NewPwd.Text
 
             ' encrypt new password
+            ' Login encodes only passwords of two or more characters, so shorter ones are refused
+            ' before any device write.
             If Len(New_Pwd) > 1 Then
-                ' Passwords of zero or one character skip encoding, leaving enc_pwd Nothing for
-                ' char_to_hex.
                 enc_pwd = EncodeStr(New_Pwd, "<PASSWORD_KEY>")
+            Else
+                MsgBox("Password too short!", , " Invalid Password")
+                Exit Sub
             End If
 
             ' to hex string for disply and interface
