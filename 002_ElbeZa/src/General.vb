@@ -138,7 +138,7 @@ Module General
                 '----
                 If trans_pip = True Then
                     For ind = 0 To DataSize - 1
-                        If IsNumeric(DataArray(ind)) Then
+                        If ind < DataSize_Ret Then
                             out_asc = out_asc & Hex(DataArray(ind)).PadLeft(2, "0")
                         Else
                             If err_cnt < 255 Then err_cnt = err_cnt + 1
