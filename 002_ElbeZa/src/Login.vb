@@ -36,6 +36,7 @@ Public Class Login
                 pwd_cnt += 1
             Else
                 PWD_FLG = False
+                Me.Close()
             End If
         End If
     End Sub
