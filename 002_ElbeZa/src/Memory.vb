@@ -26,7 +26,7 @@ Public Class Memory
         ' Nothing is sent while DEV_FLG is not True, and no message is shown.
         If DEV_FLG = True Then
             txt_Byte.Text = ""
-            USB_Setup = "C00345" & "BA" & txt_addr_rd.Text & "01"
+            USB_Setup = "C00345" & "BA" & txt_addr_rd.Text.PadLeft(4, "0") & "01"
             Readback_Byte = USB_Ctrl_Trans(USB_Setup)
 
             ' A reply of any length other than two characters leaves the byte box empty.
