@@ -7,9 +7,12 @@ Public Class NewLogin
         ' A mismatch leaves New_Pwd and the device untouched.
         If txt_PwdNew.Text = txt_PwdConf.Text Then
             ElbeZa.General.New_Pwd = txt_PwdConf.Text
-            ' Passwords shorter than two characters skip encoding, so enc_pwd stays Nothing.
+            ' Passwords shorter than two characters are refused before any device write.
             If Len(ElbeZa.General.New_Pwd) > 1 Then
                 enc_pwd = ElbeZa.General.EncodeStr(ElbeZa.General.New_Pwd, "Borimgrantisluda")
+            Else
+                MsgBox("Password too short!", , " Invalid Password")
+                Exit Sub
             End If
 
             enc_str = ElbeZa.General.char_to_hex(enc_pwd)
