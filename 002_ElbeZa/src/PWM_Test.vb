@@ -92,10 +92,11 @@ Public Class PWM_Test
 
         If General.USB_Ctrl_Trans(Str_Tx, Str_Data) = USBMsg_Ok Then
             lbl_PWM1.Text = HSc_PWM1.Value.ToString
+            PWM1_Prev_Val = HSc_PWM1.Value
             Exit Sub  ' все отлично
         End If
 
-        ' Falls back to the value read on load, since the saved values are never updated after a
+        ' Falls back to the last value the device accepted, saved on load and after each
         ' successful write.
         HSc_PWM1.Value = PWM1_Prev_Val
     End Sub
@@ -108,6 +109,7 @@ Public Class PWM_Test
 
         If General.USB_Ctrl_Trans(Str_Tx, Str_Data) = USBMsg_Ok Then
             lbl_PWM2.Text = HSc_PWM2.Value.ToString
+            PWM2_Prev_Val = HSc_PWM2.Value
             Exit Sub  ' все отлично
         End If
 
