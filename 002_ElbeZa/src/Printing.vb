@@ -179,11 +179,16 @@ Public Class Printing
         objGraphics.PageUnit = GraphicsUnit.Display
         ' Every page draws the same text from its start. Lines that do not fit inside the margins
         ' are not carried to a later page.
-        objGraphics.DrawString(Me.txt_report.Text + Me.txt_useradd.Text, New Font("Arial", 5, FontStyle.Regular, GraphicsUnit.Millimeter), Brushes.Black, MyRecF)
+        Using fntReport As New Font("Arial", 5, FontStyle.Regular, GraphicsUnit.Millimeter)
+            objGraphics.DrawString(Me.txt_report.Text + Me.txt_useradd.Text, fntReport, Brushes.Black, MyRecF)
+        End Using
         ' This is switched back so the date is placed 10 mm right and 10 mm down in the page's
         ' drawing area.
         objGraphics.PageUnit = GraphicsUnit.Millimeter
-        objGraphics.DrawString("Date : " & PrintJobStartDateTime.ToString, New Font("Arial", 4, FontStyle.Bold, GraphicsUnit.Millimeter), Brushes.Red, 10, 10)
+        Using fntDate As New Font("Arial", 4, FontStyle.Bold, GraphicsUnit.Millimeter)
+            objGraphics.DrawString("Date : " & PrintJobStartDateTime.ToString, fntDate, Brushes.Red, 10, 10)
+        End Using
+        penBlack.Dispose()
 
         page += 1
         Select Case e.PageSettings.PrinterSettings.PrintRange
@@ -232,14 +237,19 @@ Public Class Printing
     End Sub
 
     Private Sub cmd_pagelayout_Click(sender As Object, e As EventArgs) Handles cmd_pagelayout.Click
-        ' scale the margins by 2.54 before showing the page- setup dialog.
-        PageSetupDialog1.PageSettings.Margins.Left *= 2.54
-        PageSetupDialog1.PageSettings.Margins.Top *= 2.54
-        PageSetupDialog1.PageSettings.Margins.Right *= 2.54
-        PageSetupDialog1.PageSettings.Margins.Bottom *= 2.54
+        Dim marginsBefore As Margins = CType(PageSetupDialog1.PageSettings.Margins.Clone(), Margins)
+        ' on a metric locale, scale the margins by 2.54 before showing the page- setup dialog.
+        If System.Globalization.RegionInfo.CurrentRegion.IsMetric Then
+            PageSetupDialog1.PageSettings.Margins.Left *= 2.54
+            PageSetupDialog1.PageSettings.Margins.Top *= 2.54
+            PageSetupDialog1.PageSettings.Margins.Right *= 2.54
+            PageSetupDialog1.PageSettings.Margins.Bottom *= 2.54
+        End If
         ' show the page- setup dialog. The properties of PrintDocument1 will be passed to the dialog.
         ' if the user clicks ok, the pd properties will be changed.
-        PageSetupDialog1.ShowDialog()
+        If PageSetupDialog1.ShowDialog() <> DialogResult.OK Then
+            PageSetupDialog1.PageSettings.Margins = marginsBefore
+        End If
         ' reflect the changes on the controls of this form.
         RefreshMe()
     End Sub
