@@ -2685,7 +2685,7 @@ Module Basic_Routines
                 'examine status of USB
                 If Write Then            'read data from USB
                     For count = 0 To length_of_data - 1
-                        If IsNumeric(data(count)) Then     'if all data-bytes are valid
+                        If count < xfer_res Then     'if all data-bytes are valid
                             ret_strg = ret_strg & (Hex(data(count)).PadLeft(2, "0"c))
                         Else
                             If err_cnt < 255 Then err_cnt += 1
