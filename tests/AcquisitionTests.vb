@@ -134,17 +134,21 @@ Public Class AcquisitionTests
         Assert.Contains("4004718E01FE02 03E8", dev.Log())
     End Sub
 
-    <Fact>
-    Public Sub Device_FirmwareUpdateSendsTheImageBlockByBlock()
+    ' 69968 data bytes (over 64 KB) and 100 bytes, which leave no middle block, in records of up to 16 bytes;
+    ' the last byte is type 6 / major 2, the one before minor 0x40.
+    <Theory>
+    <InlineData(69968, 1094, "18")>
+    <InlineData(100, 2, "2C")>
+    Public Sub Device_FirmwareUpdateSendsTheImageBlockByBlock(ByVal size As Integer, ByVal blocks As Integer, ByVal last As String)
         Dim dev As New DeviceFile()
         dev.SetValue("C003718E01FE02", "FFFF")
         Dim main As MdiMain = Main001(dev)
-        ' 69968 data bytes (over 64 KB) in 16-byte records; the last byte is type 6 / major 2, the one before minor 0x40.
         Dim h86 As String = Path.Combine(Path.GetDirectoryName(dev.Path), "fw.h86")
         Dim lines As New List(Of String)
-        For a As Integer = 0 To 69967 Step 16
-            Dim data As String = String.Concat(Enumerable.Range(a, 16).Select(Function(k) If(k = 69966, "40", If(k = 69967, "62", (k Mod 251).ToString("X2")))))
-            lines.Add(":10" & (a Mod 65536).ToString("X4") & "00" & data & "00")
+        For a As Integer = 0 To size - 1 Step 16
+            Dim n As Integer = Math.Min(16, size - a)
+            Dim data As String = String.Concat(Enumerable.Range(a, n).Select(Function(k) If(k = size - 2, "40", If(k = size - 1, "62", (k Mod 251).ToString("X2")))))
+            lines.Add(":" & n.ToString("X2") & (a Mod 65536).ToString("X4") & "00" & data & "00")
         Next
         lines.Add(":00000001FF")
         File.WriteAllLines(h86, lines)
@@ -155,10 +159,10 @@ Public Class AcquisitionTests
                    Return False
                End Function)
         Dim sent As String() = dev.Log().Where(Function(l) l.StartsWith("4004B04F01FE")).ToArray()
-        Assert.Equal(1094, sent.Length)
-        Assert.StartsWith("4004B04F01FE40 0446", sent(0))
-        Assert.StartsWith("4004B04F01FE18 ", sent(1093))
-        Assert.True(progress > 0)
+        Assert.Equal(blocks, sent.Length)
+        Assert.StartsWith("4004B04F01FE40 " & blocks.ToString("X4"), sent(0))
+        Assert.StartsWith("4004B04F01FE" & last & " ", sent(blocks - 1))
+        Assert.Equal(blocks > 2, progress > 0)
         Assert.Equal("Firmware-Update successfully finished", main.TSS_lbl_info.Text)
     End Sub
 

@@ -99,6 +99,15 @@ Public Class AnalysisTests
         Assert.Equal("Found " & Math_Defs.peak_pos.Count(Function(p) p > 0) & " Peaks in Spectrum", found)
         Assert.Contains(40, Math_Defs.peak_pos)
         Assert.Contains(488, Math_Defs.peak_pos)
+        ' A higher shoulder that is no peak does not hide the peak beside it.
+        OpenSpectrum(main, Peak().Select(Function(v, k) If(k >= 499, 2000, v)))
+        Answer(Sub() main.TSM_PeakFinder.PerformClick(),
+               OnForm(Of Calc_PeakF)(Sub(pf)
+                                         pf.HSc_PeakW.Value = 16
+                                         pf.Button_Calc.PerformClick()
+                                         pf.Button_Cancel.PerformClick()
+                                     End Sub))
+        Assert.Contains(200, Math_Defs.peak_pos)
     End Sub
 
     <Fact>

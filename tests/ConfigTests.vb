@@ -100,6 +100,9 @@ Public Class ConfigTests
                        mem.txt_addr_rd.Text = "0002"
                        mem.cmd_read.PerformClick()
                        Assert.Equal("30", mem.txt_Byte.Text)
+                       mem.txt_addr_rd.Text = "2"
+                       mem.cmd_read.PerformClick()
+                       Assert.Equal("30", mem.txt_Byte.Text)
                        mem.txt_addr_wr.Text = "12"
                        mem.xfer_Byte.Text = "A5"
                        mem.cmd_write.PerformClick()
@@ -119,6 +122,10 @@ Public Class ConfigTests
                        Dim adc As ADC_Test = DirectCast(f, ADC_Test)
                        adc.cmd_read_14.PerformClick()
                        Assert.Equal("0123ABCD", adc.lbl_ADC_digval.Text)
+                       ' One block and one byte: the final read returns fewer than eight characters.
+                       dev.SetValue("C003906F01FE02", "0041")
+                       adc.cmd_read_14.PerformClick()
+                       Assert.Equal("00", adc.lbl_ADC_digval.Text)
                        adc.cmd_SR_Cfg.PerformClick()
                    End Sub)
         WithDialog(Sub() cfg.TSM_DDO_Test.PerformClick(),
