@@ -196,10 +196,7 @@ Public Class DDO_Test
         ' Not flips all 32 bits, so out_dat turns negative, e.g. 0 becomes -1, unless bits 11 to 13
         ' are disabled, in which case only bits 0 to 10 are kept.
         out_dat = If(ChkBit11.Enabled, Not out_dat, (Not out_dat) And &H7FF)
-        lbl_DecVal.Text = "Decimal: " + CStr(out_dat)
-        Dim s_hex As String = Hex(out_dat).PadLeft(4, "0"c)
-        lbl_HexVal.Text = "Hexadecimal: 0x" + Mid(s_hex, s_hex.Length - 3, s_hex.Length)
-        cmd_out.Enabled = False
+        out_data_chged()
     End Sub
 
     Private Sub cmd_out_Click(sender As Object, e As EventArgs) Handles cmd_out.Click
