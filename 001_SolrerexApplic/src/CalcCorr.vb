@@ -113,10 +113,6 @@ Public Class CalcCorr
                         Else
                             x_data(i) = 0
                         End If
-                        k = k + 1
-                        ' k starts at 0 here because the ACF branch does not run in the same call.
-                        ' So k tracks i from 1 to RefData_xmax.
-                        If k > RefData_xmax Then ref_data(k) = 0              ' fill Ref.array with 0 if wider than x-window
                     Next
                     Correlation.CrossCorrelate(1, RefData_xmax, IRF_Norm, x_data, y_data)
 
