@@ -24,11 +24,12 @@ Module Ui
 
     ''' <summary>
     ''' 001's main form started anew, as the application framework does, with the given device
-    ''' file attached (Nothing: demo mode). The acquisition state of the previous start is cleared.
+    ''' file attached (Nothing: demo mode) and the shipped INI changed by edit. The acquisition
+    ''' state of the previous start is cleared.
     ''' </summary>
     Private shippedIni As String
 
-    Public Function Main001(Optional ByVal dev As DeviceFile = Nothing) As Solrerex_Applic.MdiMain
+    Public Function Main001(Optional ByVal dev As DeviceFile = Nothing, Optional ByVal edit As Func(Of String, String) = Nothing) As Solrerex_Applic.MdiMain
         Dim forms = Solrerex_Applic.My.MyProject.Forms
         If forms.MdiMain.Visible Then forms.MdiMain.Dispose()
         Solrerex_Applic.Basic_Routines.DEV_FLG = False
@@ -39,7 +40,7 @@ Module Ui
         ' Each start reads the INI as shipped, not as an earlier test's dialogs left it.
         Dim ini As String = Solrerex_Applic.Basic_Routines.ini_path & "Solrerex.ini"
         If shippedIni Is Nothing Then shippedIni = IO.File.ReadAllText(ini)
-        IO.File.WriteAllText(ini, shippedIni)
+        IO.File.WriteAllText(ini, If(edit Is Nothing, shippedIni, edit(shippedIni)))
         Environment.SetEnvironmentVariable("USB_DEVICE_FILE", If(dev Is Nothing, Nothing, dev.Path))
         Try
             forms.MdiMain.Show()
@@ -140,13 +141,21 @@ Module Dialogs
                                        Next
                                    Next
                                End Sub
+        failure = Nothing
         timer.Start()
         Try
             open()
         Finally
             timer.Stop()
         End Try
+        If failure IsNot Nothing Then Throw failure
     End Sub
+
+    ''' <summary>
+    ''' The first exception of a posted step action. Mono keeps such exceptions in the unread
+    ''' BeginInvoke result, so Answer throws it when its action is done.
+    ''' </summary>
+    Private failure As Exception
 
     Private Function Controls(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Controls(x)))
@@ -174,7 +183,13 @@ Module Dialogs
         Return Function(f)
                    If Not TypeOf f Is T OrElse (ready IsNot Nothing AndAlso Not ready(DirectCast(f, T))) Then Return False
                    ' Posted, so a dialog the action opens runs outside this timer's tick.
-                   f.BeginInvoke(Sub() act(DirectCast(f, T)))
+                   f.BeginInvoke(Sub()
+                                     Try
+                                         act(DirectCast(f, T))
+                                     Catch ex As Exception
+                                         If failure Is Nothing Then failure = ex
+                                     End Try
+                                 End Sub)
                    Return True
                End Function
     End Function
