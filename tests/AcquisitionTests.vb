@@ -6,11 +6,13 @@ Public Class AcquisitionTests
 
     <Fact>
     Public Sub DemoMode_StartBreakContinueAndErase()
-        Dim main As MdiMain = Main001()
+        ' With the multiplexer on, both detectors' demo spectra grow.
+        Dim main As MdiMain = Main001(Nothing, Function(ini) ini.Replace("Multiplexer=0", "Multiplexer=-1"))
         Answer(Sub() main.TSM_Acqu_Start.PerformClick(), Yes)
         Pump(1500)
         Assert.True(BR.DAQ_FLG)
         Assert.True(BR.raw_data(1).Skip(1).Sum() > 0)
+        Assert.True(BR.raw_data(2).Skip(1).Sum() > 0)
         main.TSM_Acqu_Break.PerformClick()
         Assert.Equal(2, BR.daq_status)
         Assert.True(main.TSM_Acqu_Cont.Enabled)
@@ -53,14 +55,19 @@ Public Class AcquisitionTests
     <Fact>
     Public Sub Device_StartSendsItsSequenceAndShowsTheDeviceSpectrum()
         Dim dev As New DeviceFile()
+        ' The device keeps a run that stops on its sum of counts, which gets the longest time preset.
+        dev.SetValue("C003639C01FE01", "03")
         Dim main As MdiMain = Main001(dev)
         Assert.Equal(0, BR.daq_status)
+        ' A status reply that is no hex byte is passed over.
+        dev.SetValue("C00310EF01FE01", "XX")
         Answer(Sub() main.TSM_Acqu_Start.PerformClick(), Yes)
         Pump(1500)
         Dim log As String() = dev.Log()
         Assert.Contains("400110EF03FC00 ", log)
         Assert.Contains("400210EF01FE00 ", log)
         Assert.Contains("400110EF01FE00 ", log)
+        Assert.Contains("400410EF01FE04 " & Hex(BR.MAX_TIME).PadLeft(8, "0"c), log)
         ' The device now reports a running acquisition; its spectrum is read at each refresh.
         dev.SetValue("C00320DF01FE20", "0000000000000000E02E0000F82A00000429000070170000A816000001000000")
         dev.SetValue("PSD1_STATUS", "0,0,1000,0,0,0,12000,11000,10500,6000,5800,1")
@@ -83,22 +90,29 @@ Public Class AcquisitionTests
         Answer(Sub() main.TSM_Set_Measurement.PerformClick(), OnForm(Of DAQ_Settings)(Sub(d) d.Button_Cancel.PerformClick()))
         Assert.Equal(1, BR.mux_psd2_active)
         Assert.Contains("400410EF02FD02 0301", dev.Log())
+        ' An emptied preset box keeps the stored preset, also when a share slider moves.
         Answer(Sub() main.TSM_Set_Measurement.PerformClick(),
                OnForm(Of DAQ_Settings)(Sub(d)
                                            d.RB_PSD1_2k.Checked = True
+                                           d.txt_preset.Text = ""
+                                           d.HSc_Det2.Value = 2
                                            d.Button_Ok.PerformClick()
                                        End Sub), Yes)
         Assert.Equal(2048, BR.PSD1_Bins)
         Assert.Contains("400430CF01FE01 34", dev.Log())
         Assert.True(main.Timer_Refresh.Enabled)
+        Assert.Equal(100UI, BR.StopTime)
     End Sub
 
-    <Fact>
-    Public Sub Device_ProtocolFileLoadsIntoMeasurementSettings()
+    ' A protocol file other than *.mtc gives the stop mode after the separator of its second line.
+    <Theory>
+    <InlineData("proto.mtc", 1, "No,Type,Idle,Preset", "1,1,10,500", "2,1,20,600", "3,1,30,700")>
+    <InlineData("proto.txt", 2, "Protocol demo", "Stop;2", "Idle;Preset", "10;500", "20;600", "30;700")>
+    Public Sub Device_ProtocolFileLoadsIntoMeasurementSettings(ByVal name As String, ByVal stopMode As Integer, ByVal ParamArray lines() As String)
         Dim dev As New DeviceFile()
         Dim main As MdiMain = Main001(dev)
-        Dim mtc As String = Path.Combine(Path.GetDirectoryName(dev.Path), "proto.mtc")
-        File.WriteAllLines(mtc, {"No,Type,Idle,Preset", "1,1,10,500", "2,1,20,600", "3,1,30,700"})
+        Dim mtc As String = Path.Combine(Path.GetDirectoryName(dev.Path), name)
+        File.WriteAllLines(mtc, lines)
         Dim frames As String = Nothing
         Answer(Sub() main.TSM_Set_Measurement.PerformClick(),
                OnForm(Of DAQ_Settings)(Sub(d)
@@ -113,6 +127,40 @@ Public Class AcquisitionTests
         Assert.Equal("1-3", frames)
         Assert.Equal(20, BR.multi_par(1, 0))
         Assert.Equal(700, BR.multi_par(2, 1))
+        Assert.Equal(stopMode, BR.StopMode)
+    End Sub
+
+    <Fact>
+    Public Sub Device_MultiDaqRefusesWrongFramesAndSendsThePresetsForStartByTrigger()
+        Dim dev As New DeviceFile()
+        Dim main As MdiMain = Main001(dev)
+        Dim mtc As String = Path.Combine(Path.GetDirectoryName(dev.Path), "proto.mtc")
+        File.WriteAllLines(mtc, {"No,Type,Idle,Preset", "1,1,10,500", "2,1,20,600", "3,1,30,700"})
+        Dim refused As New List(Of String)
+        Answer(Sub() main.TSM_Set_Measurement.PerformClick(),
+               OnForm(Of DAQ_Settings)(Sub(d)
+                                           d.TabCtrlDAQ.SelectedTab = d.TabMulti
+                                           d.MultiLoad.PerformClick()
+                                           For Each frames In {({"1", ""}), ({"1", "300"}), ({"3", "1"}), ({"1", "3"})}
+                                               d.txt_Multi1.Text = frames(0)
+                                               d.txt_Multi2.Text = frames(1)
+                                               d.ChkBox_InpTrg2.Checked = True
+                                               d.Button_Ok.PerformClick()
+                                           Next
+                                       End Sub),
+               FileDialogAnswer(mtc),
+               OnForm(Of File_Select)(Sub(fs) fs.Button_Ok.PerformClick(), Function(fs) fs.FileListBox.SelectedItem IsNot Nothing AndAlso Not BoxOpen()),
+               Function(f)
+                   If f.GetType().Name <> "MessageBoxForm" OrElse f.Text <> " Invalid Parameter" Then Return False
+                   refused.Add(f.Text)
+                   f.Close()
+                   Return True
+               End Function,
+               Yes)
+        Assert.Equal(3, refused.Count)
+        Answer(Sub() main.TSM_Acqu_Start.PerformClick(), Yes)
+        ' One preset a frame, in 1/100 s, after the 4-byte header.
+        Assert.Contains(dev.Log(), Function(l) l.StartsWith("4004609F01FE10 ") AndAlso l.EndsWith("0000C3500000EA6000011170"))
     End Sub
 
     <Fact>

@@ -53,11 +53,42 @@ Public Class AnalysisTests
         Assert.Equal(8048, Get_ini_para(BR.ini_path & "Solrerex.ini", 1, "ABSCISSA", "EgyPeak", 100000000, 100))
     End Sub
 
-    ''' <summary>Drags with the given mouse button over the plot of a window from one channel to another.</summary>
+    ' Distance 100 mm over channel width 200 µm is a ratio below 1: OK asks for each detector, and
+    ' only Yes to every question saves.
+    <Theory>
+    <InlineData(True, False, "No", False)>
+    <InlineData(False, True, "No", False)>
+    <InlineData(True, True, "Yes", True)>
+    Public Sub CalibrateMarker_AnOutlyingRatioIsSavedOnlyWhenConfirmed(ByVal low1 As Boolean, ByVal low2 As Boolean, ByVal reply As String, ByVal saved As Boolean)
+        Dim main As MdiMain = Main001()
+        Dim ini As String = BR.ini_path & "Solrerex.ini"
+        Dim before As String = File.ReadAllText(ini)
+        Dim asked As Integer = 0
+        Answer(Sub() main.TSM_Set_CalibMarker.PerformClick(),
+               OnForm(Of Marker_Cal)(Sub(m)
+                                         If low1 Then m.HScB_Dist1.Value = 1000 : m.HScB_ChWdth1.Value = 20000
+                                         If low2 Then m.HScB_Dist2.Value = 1000 : m.HScB_ChWdth2.Value = 20000
+                                         m.Button_Ok.PerformClick()
+                                     End Sub),
+               Function(f)
+                   If f.GetType().Name <> "MessageBoxForm" Then Return False
+                   asked += 1
+                   f.BeginInvoke(Sub() f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = reply).PerformClick())
+                   Return True
+               End Function)
+        Assert.Equal(If(low1 And low2, 2, 1), asked)
+        Assert.Equal(saved, File.ReadAllText(ini) <> before)
+    End Sub
+
+    ''' <summary>
+    ''' Drags with the given mouse button over the plot of a window from one channel to another;
+    ''' the same channel twice is a click without a move.
+    ''' </summary>
     Private Sub Drag(ByVal idx As Integer, ByVal button As MouseButtons, ByVal chan1 As Integer, ByVal chan2 As Integer)
         Dim child As Child = BR.graphs(idx)
         Dim x = Function(chan As Integer) CInt((chan - BR.child_property(idx).min_chan) * child.PB_Plot.Width / (BR.child_property(idx).max_chan - BR.child_property(idx).min_chan))
         For Each ev In {New KeyValuePair(Of String, Integer)("PB_Plot_MouseDown", chan1), New KeyValuePair(Of String, Integer)("PB_Plot_MouseMove", chan2), New KeyValuePair(Of String, Integer)("PB_Plot_MouseUp", chan2)}
+            If chan1 = chan2 AndAlso ev.Key = "PB_Plot_MouseMove" Then Continue For
             GetType(Child).GetMethod(ev.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(child, {child.PB_Plot, New MouseEventArgs(button, 1, x(ev.Value), 10, 0)})
         Next
         Pump()
@@ -82,6 +113,14 @@ Public Class AnalysisTests
             If item Is main.TSM_FitGaussianPeak Then Assert.Contains("q=100.0%", result)
             item.PerformClick()
         Next
+        ' A straight line over the positive counts of a peak is a poor weighted fit: q near 0.
+        main.TSM_FitLinearLine.PerformClick()
+        Drag(idx, MouseButtons.Right, 185, 215)
+        Assert.Contains("Goodness-of-Fit: 0.00", BR.graphs(idx).lbl_info3.Text)
+        ' A right click without a drag fits nothing, and the display refresh goes on.
+        Drag(idx, MouseButtons.Right, 200, 200)
+        Assert.True(main.Timer_Refresh.Enabled)
+        main.TSM_FitLinearLine.PerformClick()
     End Sub
 
     <Fact>
@@ -126,6 +165,20 @@ Public Class AnalysisTests
                                     End Sub))
         Assert.True(main.Visible)
         Assert.StartsWith("Calculated Data:", BR.graphs(0).Text)
+        ' A range that is no number is refused.
+        Dim caption As String = Nothing
+        Answer(Sub() main.TSM_FourierFFTIFFT.PerformClick(),
+               OnForm(Of Calc_FFTs)(Sub(f)
+                                        f.Txt_Range.Text = ""
+                                        f.Button_Ok.PerformClick()
+                                    End Sub),
+               Function(f)
+                   If f.GetType().Name <> "MessageBoxForm" Then Return False
+                   caption = f.Text
+                   f.Close()
+                   Return True
+               End Function)
+        Assert.Equal(" Invalid Parameter", caption)
     End Sub
 
     <Fact>

@@ -38,7 +38,8 @@ Public Class DeviceTests
     Public Sub TransferPsd1_TurnsTheDataBlockIntoStatusWordsAndBins()
         Main001()
         Dim dev As New DeviceFile()
-        dev.SetValue("PSD1_STATUS", "0,0,5,1,0,0,12000,11000,10500,6000,5800,1")
+        ' Word 5: 3 frames, frame field 200 (the upper half of its byte) and idle time 40000.
+        dev.SetValue("PSD1_STATUS", "0,0,5,1," & (3 * 2 ^ 24 + 200 * 2 ^ 16 + 40000) & ",0,12000,11000,10500,6000,5800,1")
         Dim pipes = dev.Device().GetpPipesList()
         BR.CtrlPipe = pipes(0)
         BR.DataPipe = pipes(1)
@@ -57,6 +58,7 @@ Public Class DeviceTests
         Assert.Equal(6000, BR.RealTime(0))
         Assert.Equal(12000, BR.ADC_Rate(0))
         Assert.Equal(1, BR.daq_status)
+        Assert.Equal({3, 201, 40000}, {BR.TotalNoFrames, BR.ActFrameNo, BR.IdleTime})
         Assert.Equal(4294967296.0, CDbl(BR.child_property(1).sum_cts))
     End Sub
 

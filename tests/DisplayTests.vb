@@ -42,6 +42,10 @@ Public Class DisplayTests
         main.TSM_Disp_Flatness.PerformClick()
         main.TSM_Disp_LinLog.PerformClick()
         Assert.True(BR.child_property(zoomed).Log_Flg)
+        ' A maximum of 1 gives the auto exponent 0; one step down keeps the lowest full scale.
+        Dim flat As Integer = OpenSpectrum(main, Enumerable.Repeat(1, 64))
+        main.TSB_Dec.PerformClick()
+        Assert.Equal(1, BR.child_property(flat).manu_Y)
     End Sub
 
     <Fact>

@@ -98,6 +98,18 @@ Public Class FileTests
         Assert.StartsWith("Calculated Data: ", BR.graphs(idx).Text)
         Assert.Equal(5, BR.child_property(idx).max_chan)
         Assert.Equal({0, 10, 50, 50, 40}, BR.raw_data(idx).Skip(1).Take(5))
+        Assert.Equal(150, BR.child_property(idx).sum_cts)
+        ' Another file chosen in the list brings its own header.
+        Write("u.hdr", "Information on Calculated Data:", "Data are from Detector-No.:  1", "Data are of Type: Energy",
+              "Minimum of Data:  0", "Maximum of Data:  7", "Sum over all Data: 14", "Calculation History:")
+        Dim other As String = Write("u.acd", Enumerable.Repeat("0", 32).Concat({"7", "7"}).ToArray())
+        Answer(Sub() main.TSM_FileCalc.PerformClick(), FileDialogAnswer(acd),
+               OnForm(Of File_Select)(Sub(fs)
+                                          fs.FileListBox.SelectedItem = other
+                                          fs.Button_Ok.PerformClick()
+                                      End Sub, Function(fs) fs.FileListBox.SelectedItem IsNot Nothing AndAlso Not BoxOpen()), CloseMessages)
+        Pump()
+        Assert.Equal(14, BR.child_property(Array.FindLastIndex(BR.graphs, Function(g) g IsNot Nothing AndAlso Not g.IsDisposed AndAlso g.Text.Contains(other))).sum_cts)
         ' Window 0 holds a calculation's result; saving it writes .hdr and .acd, which open again unchanged.
         BR.graphs(idx).Activate()
         Pump()

@@ -1110,8 +1110,8 @@ Module Basic_Routines
                     Next
                     ' Word 5 packs frame data. Example 0x0302001E: TotalNoFrames 3, ActFrameNo 2 +
                     ' 1 = 3, IdleTime 30.
-                    TotalNoFrames = ADC_Rates(5) / 2 ^ 24
-                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) / 2 ^ 16) + 1
+                    TotalNoFrames = ADC_Rates(5) \ 2 ^ 24
+                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) \ 2 ^ 16) + 1
                     IdleTime = ADC_Rates(5) - TotalNoFrames * 2 ^ 24 - (ActFrameNo - 1) * 2 ^ 16
                     PresetActFrame = ADC_Rates(6)
                     ADC_Rate(0) = ADC_Rates(7)
@@ -1144,8 +1144,8 @@ Module Basic_Routines
                         ADC_Rates(4 + rec_idx) = res
                         res = 0
                     Next
-                    TotalNoFrames = ADC_Rates(5) / 2 ^ 24
-                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) / 2 ^ 16) + 1
+                    TotalNoFrames = ADC_Rates(5) \ 2 ^ 24
+                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) \ 2 ^ 16) + 1
                     IdleTime = ADC_Rates(5) - TotalNoFrames * 2 ^ 24 - (ActFrameNo - 1) * 2 ^ 16
                     PresetActFrame = ADC_Rates(6)
                     ADC_Rate(1) = ADC_Rates(7)
@@ -1175,8 +1175,8 @@ Module Basic_Routines
                         ADC_Rates(4 + rec_idx) = res
                         res = 0
                     Next
-                    TotalNoFrames = ADC_Rates(5) / 2 ^ 24
-                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) / 2 ^ 16) + 1
+                    TotalNoFrames = ADC_Rates(5) \ 2 ^ 24
+                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) \ 2 ^ 16) + 1
                     IdleTime = ADC_Rates(5) - TotalNoFrames * 2 ^ 24 - (ActFrameNo - 1) * 2 ^ 16
                     PresetActFrame = ADC_Rates(6)
                     ADC_Rate(0) = ADC_Rates(7)
@@ -1207,8 +1207,8 @@ Module Basic_Routines
                         ADC_Rates(4 + rec_idx) = res
                         res = 0
                     Next
-                    TotalNoFrames = ADC_Rates(5) / 2 ^ 24
-                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) / 2 ^ 16) + 1
+                    TotalNoFrames = ADC_Rates(5) \ 2 ^ 24
+                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) \ 2 ^ 16) + 1
                     IdleTime = ADC_Rates(5) - TotalNoFrames * 2 ^ 24 - (ActFrameNo - 1) * 2 ^ 16
                     PresetActFrame = ADC_Rates(6)
                     ADC_Rate(1) = ADC_Rates(7)
@@ -1417,7 +1417,8 @@ Module Basic_Routines
         Dim f_indx As Byte = MdiMain.ActiveMdiChild.Tag
 
         If child_property(f_indx).manu_Y = 0 Then child_property(f_indx).manu_Y = child_property(f_indx).auto_Y
-        child_property(f_indx).manu_Y = child_property(f_indx).manu_Y - 1
+        ' An auto exponent of 0 (maximum 1) stays 0 here and becomes 1 below.
+        If child_property(f_indx).manu_Y > 0 Then child_property(f_indx).manu_Y = child_property(f_indx).manu_Y - 1
         If child_property(f_indx).manu_Y < 1 Then child_property(f_indx).manu_Y = 1
         MdiMain.TSB_Auto.Checked = False
         MdiMain.TSB_Inc.Checked = False
@@ -1985,8 +1986,8 @@ Module Basic_Routines
                         data(idx) = rec_data(idx)
                     Next
                     child_property(EGY_1).max_y = CInt(data_max)   'set max value in listing
-                    TotalNoFrames = ADC_Rates(5) / 2 ^ 24
-                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) / 2 ^ 16) + 1
+                    TotalNoFrames = ADC_Rates(5) \ 2 ^ 24
+                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) \ 2 ^ 16) + 1
                     IdleTime = ADC_Rates(5) - TotalNoFrames * 2 ^ 24 - (ActFrameNo - 1) * 2 ^ 16
                     PresetActFrame = ADC_Rates(6)
                     ADC_Rate(0) = ADC_Rates(7)
@@ -2060,8 +2061,8 @@ Module Basic_Routines
                         data(idx) = rec_data(idx)
                     Next
                     child_property(EGY_2).max_y = CInt(data_max)   'set max value in listing
-                    TotalNoFrames = ADC_Rates(5) / 2 ^ 24
-                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) / 2 ^ 16) + 1
+                    TotalNoFrames = ADC_Rates(5) \ 2 ^ 24
+                    ActFrameNo = CInt((ADC_Rates(5) - TotalNoFrames * 2 ^ 24) \ 2 ^ 16) + 1
                     IdleTime = ADC_Rates(5) - TotalNoFrames * 2 ^ 24 - (ActFrameNo - 1) * 2 ^ 16
                     PresetActFrame = ADC_Rates(6)
                     ADC_Rate(1) = ADC_Rates(7)
@@ -2269,12 +2270,12 @@ Module Basic_Routines
                 child_property(windx).sum_cts = CDbl(s_cts)
             Case EGY_2
                 For idx = (child_property(windx).min_chan + 50) To child_property(windx).max_chan - 50
-                    raw_data(POS_2)(idx) = CInt(raw_data(POS_2)(idx) + Rnd() * 500 + idx / 5)
-                    If raw_data(POS_2)(idx) < 0 Then raw_data(POS_2)(idx) = 0
-                    If raw_data(POS_2)(idx) > child_property(windx).max_y Then
-                        child_property(windx).max_y = raw_data(POS_2)(idx)
+                    raw_data(EGY_2)(idx) = CInt(raw_data(EGY_2)(idx) + Rnd() * 500 + idx / 5)
+                    If raw_data(EGY_2)(idx) < 0 Then raw_data(EGY_2)(idx) = 0
+                    If raw_data(EGY_2)(idx) > child_property(windx).max_y Then
+                        child_property(windx).max_y = raw_data(EGY_2)(idx)
                     End If
-                    s_cts += raw_data(POS_2)(idx)
+                    s_cts += raw_data(EGY_2)(idx)
                 Next
                 child_property(windx).sum_cts = CDbl(s_cts)
         End Select
@@ -2924,8 +2925,9 @@ Module Basic_Routines
         'decides what structure should be sent to DAQ
         If (TrigMode And &H3) = 1 Then
             daq_para_len = 4 + (CByte(last_frame - first_frame) + 1) * 4
+            ' multi_par row 0 holds the first frame, as in the branch below.
             For frame_ptr = first_frame To last_frame
-                data_str = data_str & Hex(multi_par(frame_ptr, 1) * repeat_state).PadLeft(8, "0"c)
+                data_str = data_str & Hex(multi_par(frame_ptr - first_frame, 1) * repeat_state).PadLeft(8, "0"c)
             Next
         ElseIf (TrigMode And &H3) = 3 Then    'do nothings except general settings
             daq_para_len = 4
@@ -3638,6 +3640,7 @@ Module Basic_Routines
             USB_Ctrl_Trans("400410EF01FE04", strg_out)
         Else
             strg_out = Hex(MAX_TIME).PadLeft(8, "0"c)  'daq stop clock counter 1/100sec timebase
+            USB_Ctrl_Trans("400410EF01FE04", strg_out)
         End If
 
         'Choose PSD1 for read-out
@@ -3728,9 +3731,9 @@ Module Basic_Routines
 
             'reply from DAQ after reset will indicate if protocol is aut_started or not
             ret_val = USB_Ctrl_Trans(GET_DAQ_STAT, String.Empty)
-            ' Only the no-hardware reply is filtered; the status is read as one hex byte.
+            ' The status is read as one hex byte; an error reply leaves daq_status as it was.
             If ret_val <> USBMsg_NoHW Then     'avoids run-time error due empty String-Conversion
-                daq_status = Convert.ToByte(ret_val, 16)
+                If ret_val.Length = 2 Then daq_status = Convert.ToByte(ret_val, 16)
                 ClearAllChilds()
             End If
         Else          'DEMO mode

@@ -13,6 +13,10 @@ Public Class Calc_FFTs
     Private Sub Button_Ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Ok.Click
         ' Calculate FFT  
         Dim idx As Byte ' Idx to window to be transformed
+        If Not IsNumeric(Txt_Range.Text) Then
+            MsgBox("The range must be a number!", MsgBoxStyle.Exclamation, " Invalid Parameter")
+            Exit Sub
+        End If
         ' Sized from NPts, which only the Load handler sets. Each array holds NPts + 1 entries.
         Dim base2data(NPts) As Single
         Dim d(NPts) As Integer

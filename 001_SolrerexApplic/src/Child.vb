@@ -632,8 +632,8 @@ Public Class Child
                             End If
                         End If
                         Plot_Child_Only(windx)
-                        MdiMain.Timer_Refresh.Enabled = True
                     End If
+                    MdiMain.Timer_Refresh.Enabled = True
             End Select
             ' Every right-button release ends marker mode 20 or fit mode 30. A left release keeps
             ' mode 10, so bars can be moved again.

@@ -163,6 +163,8 @@ Public Class DAQ_Settings
 
     'Calculates the integral counts and times for each detector if multiplexing is used
     Private Sub Change_Psd_Time_Cts()
+        ' An emptied preset box leaves the shares as they are shown.
+        If Not IsNumeric(txt_preset.Text) Then Exit Sub
         ' Indexes 0 and 1 are real and live time, and index 2 is integral counts.
         If cmb_stop_cond.SelectedIndex < 2 Then
             ' Splits the preset between the detectors in proportion to their slider values.
@@ -213,11 +215,11 @@ Public Class DAQ_Settings
         Dim command As String = "4004A45B01FE40"
         USB_Ctrl_Trans(command, strg_2hex)
 
-        first_frame = CByte(txt_Multi1.Text)
-        last_frame = CByte(txt_Multi2.Text)
-        ' Requires first ≥ 1 and at least two measurements (last > first). CByte accepts only
-        ' whole numbers 0 to 255 in the text boxes.
-        If last_frame - first_frame < 1 Or first_frame < 1 Then
+        ' Text that is not a whole number 0 to 255 gives 0, which the check below refuses.
+        Byte.TryParse(txt_Multi1.Text, first_frame)
+        Byte.TryParse(txt_Multi2.Text, last_frame)
+        ' Requires first ≥ 1 and at least two measurements (last > first).
+        If CInt(last_frame) - first_frame < 1 Or first_frame < 1 Then
             MsgBox("Input parameter wrong." & vbCrLf & "First / Last Measurement number wrong!", MsgBoxStyle.Exclamation, " Invalid Parameter")
             Return False
         End If
@@ -289,9 +291,10 @@ Public Class DAQ_Settings
     Private Sub Accept_Param()
         StopMode = cmb_stop_cond.SelectedIndex + 1
         Select Case StopMode
-            Case 1, 2 : StopTime = CUInt(txt_preset.Text)
+            ' An emptied preset box keeps the stored preset.
+            Case 1, 2 : If IsNumeric(txt_preset.Text) Then StopTime = CUInt(txt_preset.Text)
                 MdiMain.TSM_Acqu_Erase_PSD1.Enabled = True
-            Case 3 : StopCounts = Convert.ToDouble(txt_preset.Text)
+            Case 3 : If IsNumeric(txt_preset.Text) Then StopCounts = Convert.ToDouble(txt_preset.Text)
                 MdiMain.TSM_Acqu_Erase_PSD1.Enabled = False
         End Select
 

@@ -587,8 +587,9 @@ Public Class File_Select
         Dim new_data(4097) As Integer
 
         str_type = ""
-        ' GetHeaderInfo rewrites SelectedFile to the .hdr name; the data below are read from
-        ' FileName.
+        ' The header is read beside the file chosen in the list, which the data below come from.
+        ' GetHeaderInfo rewrites SelectedFile to the .hdr name.
+        SelectedFile = FileName
         GetHeaderInfo(data_typ, y_minval, my_sum)
         If data_typ < 3 Then str_type = " from PSD1"
         If data_typ > 2 Then str_type = " from PSD2"
@@ -794,13 +795,13 @@ Public Class File_Select
                                 ' read as StopMode.
                                 StopMode = CByte(Mid(txt_line, txt_line.Length, 1))
                             Else
-                                StopMode = CByte(Mid(txt_line, line_res, 1))
+                                StopMode = CByte(Mid(txt_line, line_res + 1, 1))
                             End If
                         End If
 
                     Else
                         line_res = InStr(txt_line, ",") Or InStr(txt_line, ";") Or InStr(txt_line, ":")
-                        tmp_array(idx - 3, 0) = CLng(Strings.Left(txt_line, line_res))
+                        tmp_array(idx - 3, 0) = CLng(Strings.Left(txt_line, line_res - 1))
                         ' Nothing compares as 0 with a Long, so a zero in either column ends
                         ' loading at once. multi_par then keeps its old content, and last_frame
                         ' stays at the 0 set above.

@@ -163,11 +163,12 @@ Module Fitting
                                 g.DrawLine(colr, L, H - z0, R, H - z1)
                             Next
                         Else
-                            For i = lft + 1 To rgt
+                            ' Here i is the channel; fitcurve(0) is channel lft.
+                            For i = lft To rgt - 1
                                 L = (i - lft_pt) * PB_WDTH_CHAN
                                 R = (i - lft_pt + 1) * PB_WDTH_CHAN
-                                z0 = Log(fitcurve(i)) * Yfct
-                                z1 = Log(fitcurve(i + 1)) * Yfct
+                                z0 = Log(fitcurve(i - lft)) * Yfct
+                                z1 = Log(fitcurve(i - lft + 1)) * Yfct
                                 g.DrawLine(colr, L, H - z0, R, H - z1)
                             Next
                         End If
@@ -189,8 +190,8 @@ Module Fitting
                             For i = lft To rgt - 1
                                 L = (i - lft_pt) * PB_WDTH_CHAN
                                 R = (i - lft_pt + 1) * PB_WDTH_CHAN
-                                z0 = fitcurve(i) * Yfct
-                                z1 = fitcurve(i + 1) * Yfct
+                                z0 = fitcurve(i - lft) * Yfct
+                                z1 = fitcurve(i - lft + 1) * Yfct
                                 g.DrawLine(colr, L, H - z0, R, H - z1)
                             Next
                         End If
@@ -262,16 +263,12 @@ Module Fitting
         sig_a = Sqrt((1 + (sx * sx) / (ss * sigdat)) / ss)
         sig_b = Sqrt(1 / sigdat)
         q = 1
-        ' Only the unweighted fit computes q and rescales the errors by the residual scatter. With
-        ' weights, q stays 1.
+        ' Only the weighted fit computes q. The unweighted fit has no errors to test chi2
+        ' against, so q stays 1 and the errors are rescaled by the residual scatter.
         If mwt_flg Then
             For i = 0 To (x_rgt - x_lft)
                 t = Sqrt(Y(i))
                 chi2 = chi2 + ((Y(i) - a(1) - (a(2) * (i + x_lft))) / t) ^ 2
-            Next i
-        Else
-            For i = 0 To (x_rgt - x_lft)
-                chi2 = chi2 + ((Y(i) - a(1) - (a(2) * (i + x_lft))) ^ 2)
             Next i
             ' Uses module lft and rgt, which LIN_FIT sets equal to x_lft and x_rgt before the
             ' call.
@@ -280,6 +277,10 @@ Module Fitting
                 'Equation (4.2.12)
                 'For practical purposes, an acceptable model should have Q larger, say than 10-3 or 10-2.
             End If
+        Else
+            For i = 0 To (x_rgt - x_lft)
+                chi2 = chi2 + ((Y(i) - a(1) - (a(2) * (i + x_lft))) ^ 2)
+            Next i
             ' n - 2 must be positive. LIN_FIT allows no fewer than 3 points.
             sigdat = Sqrt(chi2 / (n - 2))
             'Equation (4.2.13).

@@ -151,7 +151,7 @@ Public Class Marker_Cal
         'consistency. The input from the dialogue into the 
         'global variables. The return value must be TRUE
 
-        Dim value_chk As Boolean
+        Dim value_chk As Boolean = True
 
         det1_offset = HScB_Offset1.Value
         ch_wdth1 = HScB_ChWdth1.Value
@@ -175,12 +175,11 @@ Public Class Marker_Cal
                       "Continue anyway?", _
                       MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, _
                       "Outranging Values") = vbNo Then
-                value_chk = True
+                value_chk = False
                 Return value_chk
             End If
         Else
             value_chk = True
-            Return value_chk
         End If
 
         If CSng(psd_dst2 / ch_wdth2) * 10 < 1 Then
@@ -189,7 +188,7 @@ Public Class Marker_Cal
                       "Continue anyway?", _
                       MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, _
                       "Outranging Values") = vbNo Then
-                value_chk = True
+                value_chk = False
             End If
         Else
             value_chk = True
