@@ -30,6 +30,17 @@ Public Class ConfigTests
                    Sub(f) Assert.Equal("FW-Release: None", DirectCast(f, About).lbl_FW_revision.Text))
         WithDialog(Sub() cfg.TSM_SerialNo.PerformClick(),
                    Sub(f) Assert.False(DirectCast(f, SerialNo).cmd_transfer.Enabled))
+        ' A new password that no device stored unlocks nothing.
+        Dim caption As String = Nothing
+        WithDialog(Sub() cfg.TSM_NewLogin.PerformClick(),
+                   Sub(f)
+                       Dim dlg As NewLogin = DirectCast(f, NewLogin)
+                       dlg.txt_PwdNew.Text = "secret1"
+                       dlg.txt_PwdConf.Text = "secret1"
+                       caption = MessageOf(Sub() dlg.cmd_ok.PerformClick())
+                   End Sub)
+        Assert.Equal(" New Password", caption)
+        Assert.False(General.PWD_FLG)
     End Sub
 
     <Fact>
@@ -86,6 +97,11 @@ Public Class ConfigTests
                        sn.cmb_gas_cfg.SelectedIndex = 0 : sn.cmb_MEM_cfg.SelectedIndex = 0 : sn.cmb_HV_cfg.SelectedIndex = 0
                        sn.cmd_receive.PerformClick()
                        Assert.Equal({1, 1, 2}, {sn.cmb_gas_cfg.SelectedIndex, sn.cmb_MEM_cfg.SelectedIndex, sn.cmb_HV_cfg.SelectedIndex})
+                       ' A configuration digit beyond a list leaves that choice, and the rest is read.
+                       dev.SetValue("C00343BC02FD10", "00000000000000002612010080118467")
+                       sn.cmd_receive.PerformClick()
+                       Assert.Equal(1, sn.cmb_gas_cfg.SelectedIndex)
+                       Assert.Equal("2", sn.lbl_inc_no.Text)
                    End Sub)
     End Sub
 

@@ -18,14 +18,17 @@ Public Class NewLogin
             enc_str = ElbeZa.General.char_to_hex(enc_pwd)
             'Write the password
             to_enc_str = "4004966901FE10"
-            Call ElbeZa.General.USB_Ctrl_Trans(to_enc_str, enc_str)
+            Dim stored As Boolean = ElbeZa.General.USB_Ctrl_Trans(to_enc_str, enc_str) = ElbeZa.General.USBMsg_Ok
 
             'Enable the USB communication 
             to_enc_str = "4004956A01FE01"
-            Call ElbeZa.General.USB_Ctrl_Trans(to_enc_str, "01")
-            ' The flag is set only when both entries match, after both device writes.
-            ElbeZa.General.PWD_FLG = True
-            Me.Close()
+            ' The flag is set only when both entries match and the device took both writes.
+            If stored And ElbeZa.General.USB_Ctrl_Trans(to_enc_str, "01") = ElbeZa.General.USBMsg_Ok Then
+                ElbeZa.General.PWD_FLG = True
+                Me.Close()
+            Else
+                MsgBox("Password could not be stored!", , " New Password")
+            End If
 
         Else
 

@@ -28,14 +28,14 @@ Public Class SerialNo
             txt_SN_article.Text = Mid(USBbuf, 21, 4)                'Artikel Nummer
             myInt = CInt(Mid(USBbuf, 21, 4)) - 100                  'Solrerex Type
             If myInt >= 10 Then myInt -= 10                         'Correction Solrerex 10 Oct 07
-            If myInt <= cmb_dev_type.MaxDropDownItems Then cmb_dev_type.SelectedIndex = myInt
+            If myInt < cmb_dev_type.Items.Count Then cmb_dev_type.SelectedIndex = myInt
             txt_SN_type.Text = Mid(USBbuf, 25, 4)                   'TYP
             myInt = CInt(Mid(USBbuf, 25, 1))
-            If myInt <= cmb_gas_cfg.MaxDropDownItems Then cmb_gas_cfg.SelectedIndex = myInt '0= INT Trigger
+            If myInt < cmb_gas_cfg.Items.Count Then cmb_gas_cfg.SelectedIndex = myInt '0= INT Trigger
             myInt = CInt(Mid(USBbuf, 26, 1))
-            If myInt <= cmb_MEM_cfg.MaxDropDownItems Then cmb_MEM_cfg.SelectedIndex = myInt '0= One SRAM HW-Installed
+            If myInt < cmb_MEM_cfg.Items.Count Then cmb_MEM_cfg.SelectedIndex = myInt '0= One SRAM HW-Installed
             myInt = CInt(Mid(USBbuf, 27, 1))
-            If myInt <= cmb_HV_cfg.MaxDropDownItems Then cmb_HV_cfg.SelectedIndex = myInt '0= no HV-Modul
+            If myInt < cmb_HV_cfg.Items.Count Then cmb_HV_cfg.SelectedIndex = myInt '0= no HV-Modul
             txt_SN_inc.Text = Mid(USBbuf, 29, 4)                    'Incremental Number
             ' Xor with 8465 undoes itself, so the same step encodes and decodes; e.g. 8464 Xor
             ' 8465 = 1.
@@ -76,14 +76,14 @@ Public Class SerialNo
             txt_SN_article.Text = Mid(General.Cfg_SerNo, 21, 4)                'Artikel Nummer
             myInt = CInt(Mid(General.Cfg_SerNo, 21, 4)) - 100                  'Solrerex Type
             If myInt >= 10 Then myInt -= 10                                    'Correction Solrerex 10 Oct 07
-            If myInt <= cmb_dev_type.MaxDropDownItems Then cmb_dev_type.SelectedIndex = myInt
+            If myInt < cmb_dev_type.Items.Count Then cmb_dev_type.SelectedIndex = myInt
             txt_SN_type.Text = Mid(General.Cfg_SerNo, 25, 4)                   'TYP
             myInt = CInt(Mid(General.Cfg_SerNo, 25, 1))
-            If myInt <= cmb_gas_cfg.MaxDropDownItems Then cmb_gas_cfg.SelectedIndex = myInt '0= INT Trigger
+            If myInt < cmb_gas_cfg.Items.Count Then cmb_gas_cfg.SelectedIndex = myInt '0= INT Trigger
             myInt = CInt(Mid(General.Cfg_SerNo, 26, 1))
-            If myInt <= cmb_MEM_cfg.MaxDropDownItems Then cmb_MEM_cfg.SelectedIndex = myInt '0= One SRAM HW-Installed
+            If myInt < cmb_MEM_cfg.Items.Count Then cmb_MEM_cfg.SelectedIndex = myInt '0= One SRAM HW-Installed
             myInt = Convert.ToByte(Mid(General.Cfg_SerNo, 27, 1), 16)
-            If myInt <= cmb_HV_cfg.MaxDropDownItems Then cmb_HV_cfg.SelectedIndex = myInt '0= no HV-Modul
+            If myInt < cmb_HV_cfg.Items.Count Then cmb_HV_cfg.SelectedIndex = myInt '0= no HV-Modul
             txt_SN_inc.Text = Mid(General.Cfg_SerNo, 29, 4)                    'Incremental Number
             myInt = CInt(Mid(General.Cfg_SerNo, 29, 4)) Xor 8465               'Bit-Config got inverted
             If myInt <= Me.HSc_Inc_no.Maximum Then Me.HSc_Inc_no.Value = myInt
