@@ -136,7 +136,7 @@ Public Class AcquisitionTests
         Dim main As MdiMain = Main001(dev)
         Dim mtc As String = Path.Combine(Path.GetDirectoryName(dev.Path), "proto.mtc")
         File.WriteAllLines(mtc, {"No,Type,Idle,Preset", "1,1,10,500", "2,1,20,600", "3,1,30,700"})
-        Dim refused As New List(Of String)
+        Dim refused As Integer = 0
         Answer(Sub() main.TSM_Set_Measurement.PerformClick(),
                OnForm(Of DAQ_Settings)(Sub(d)
                                            d.TabCtrlDAQ.SelectedTab = d.TabMulti
@@ -152,12 +152,12 @@ Public Class AcquisitionTests
                OnForm(Of File_Select)(Sub(fs) fs.Button_Ok.PerformClick(), Function(fs) fs.FileListBox.SelectedItem IsNot Nothing AndAlso Not BoxOpen()),
                Function(f)
                    If f.GetType().Name <> "MessageBoxForm" OrElse f.Text <> " Invalid Parameter" Then Return False
-                   refused.Add(f.Text)
+                   refused += 1
                    f.Close()
                    Return True
                End Function,
                Yes)
-        Assert.Equal(3, refused.Count)
+        Assert.Equal(3, refused)
         Answer(Sub() main.TSM_Acqu_Start.PerformClick(), Yes)
         ' One preset a frame, in 1/100 s, after the 4-byte header.
         Assert.Contains(dev.Log(), Function(l) l.StartsWith("4004609F01FE10 ") AndAlso l.EndsWith("0000C3500000EA6000011170"))

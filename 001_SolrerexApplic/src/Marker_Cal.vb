@@ -178,8 +178,6 @@ Public Class Marker_Cal
                 value_chk = False
                 Return value_chk
             End If
-        Else
-            value_chk = True
         End If
 
         If CSng(psd_dst2 / ch_wdth2) * 10 < 1 Then
@@ -190,8 +188,6 @@ Public Class Marker_Cal
                       "Outranging Values") = vbNo Then
                 value_chk = False
             End If
-        Else
-            value_chk = True
         End If
 
         Return value_chk
