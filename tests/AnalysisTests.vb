@@ -31,11 +31,27 @@ Public Class AnalysisTests
     <Fact>
     Public Sub CalibrateMarker_ReopensWithTheChosenUnitAndValue()
         Dim main As MdiMain = Main001()
+        ' A wavelength typed and confirmed with Ok is saved.
+        Answer(Sub() main.TSM_Set_CalibMarker.PerformClick(),
+               OnForm(Of Marker_Cal)(Sub(m)
+                                         m.RB_Wavelen.Checked = True
+                                         m.Text_Egy_Wlen.Text = "0.2"
+                                         m.Button_Ok.PerformClick()
+                                     End Sub))
+        Assert.Equal(200000, Get_ini_para(BR.ini_path & "Solrerex.ini", 1, "ABSCISSA", "Lambda", 100000000, 1000))
+        ' An energy left by validation keeps its decimals when the unit is chosen again.
+        Dim shown As String = Nothing
         Answer(Sub() main.TSM_Set_CalibMarker.PerformClick(),
                OnForm(Of Marker_Cal)(Sub(m)
                                          m.RB_Energy.Checked = True
+                                         m.Text_Egy_Wlen.Text = "8.1"
+                                         m.ValidateChildren()
+                                         m.RB_Wavelen.Checked = True
+                                         m.RB_Energy.Checked = True
+                                         shown = m.Text_Egy_Wlen.Text
                                          m.Button_Ok.PerformClick()
                                      End Sub))
+        Assert.Equal("8.100", shown)
         Assert.Equal(5, BR.mark_mode)
         Dim unit As Boolean = False
         Dim value As String = Nothing
@@ -48,13 +64,13 @@ Public Class AnalysisTests
                                          m.Button_Ok.PerformClick()
                                      End Sub))
         Assert.True(unit)
-        Assert.Equal("8.048", value)
+        Assert.Equal("8.100", value)
         Assert.Equal(5, BR.mark_mode)
-        Assert.Equal(8048, Get_ini_para(BR.ini_path & "Solrerex.ini", 1, "ABSCISSA", "EgyPeak", 100000000, 100))
+        Assert.Equal(8100, Get_ini_para(BR.ini_path & "Solrerex.ini", 1, "ABSCISSA", "EgyPeak", 100000000, 100))
     End Sub
 
     ' Distance 100 mm over channel width 200 µm is a ratio below 1: OK asks for each detector, and
-    ' only Yes to every question saves.
+    ' only Yes to every question saves and closes.
     <Theory>
     <InlineData(True, False, "No", False)>
     <InlineData(False, True, "No", False)>
@@ -64,11 +80,14 @@ Public Class AnalysisTests
         Dim ini As String = BR.ini_path & "Solrerex.ini"
         Dim before As String = File.ReadAllText(ini)
         Dim asked As Integer = 0
+        Dim stayed As Boolean
         Answer(Sub() main.TSM_Set_CalibMarker.PerformClick(),
                OnForm(Of Marker_Cal)(Sub(m)
                                          If low1 Then m.HScB_Dist1.Value = 1000 : m.HScB_ChWdth1.Value = 20000
                                          If low2 Then m.HScB_Dist2.Value = 1000 : m.HScB_ChWdth2.Value = 20000
                                          m.Button_Ok.PerformClick()
+                                         stayed = m.Visible
+                                         If stayed Then m.Button_Cancel.PerformClick()
                                      End Sub),
                Function(f)
                    If f.GetType().Name <> "MessageBoxForm" Then Return False
@@ -78,6 +97,7 @@ Public Class AnalysisTests
                End Function)
         Assert.Equal(If(low1 And low2, 2, 1), asked)
         Assert.Equal(saved, File.ReadAllText(ini) <> before)
+        Assert.Equal(Not saved, stayed)
     End Sub
 
     ''' <summary>
@@ -96,11 +116,13 @@ Public Class AnalysisTests
 
     <Fact>
     Public Sub FitData_PeakFunctionsFindTheCentre()
-        Dim main As MdiMain = Main001()
+        ' Pearson VII with exponent 10, and no more than 20 iterations: a derivative off by a
+        ' constant factor no longer converges in time.
+        Dim main As MdiMain = Main001(edit:=Function(ini) ini.Replace("M_FACT=100", "M_FACT=1000").Replace("MAX_ITER=100", "MAX_ITER=20"))
         ' Five times the usual peak without its background: a Log-Normal width slope off by the width
         ' no longer converges there, and the Gauss fit is close enough for gammq's series branch.
         Dim idx As Integer = OpenSpectrum(main, Peak().Select(Function(v) (v - 20) * 5))
-        Dim symmetric = {main.TSM_FitGaussianPeak, main.TSM_FitLorentzianPeak, main.TSM_FitGaussLorentz, main.TSM_FitLaplacePeak}
+        Dim symmetric = {main.TSM_FitGaussianPeak, main.TSM_FitLorentzianPeak, main.TSM_FitGaussLorentz, main.TSM_FitLaplacePeak, main.TSM_FitLogisticPeak, main.TSM_FitPearsonVIIPeak}
         For Each item In symmetric.Concat({main.TSM_FitLogNormalLeft, main.TSM_FitLogNormRight})
             item.PerformClick()
             Drag(idx, MouseButtons.Right, 150, 250)

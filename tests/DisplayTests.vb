@@ -46,6 +46,38 @@ Public Class DisplayTests
         Dim flat As Integer = OpenSpectrum(main, Enumerable.Repeat(1, 64))
         main.TSB_Dec.PerformClick()
         Assert.Equal(1, BR.child_property(flat).manu_Y)
+        ' Log columns draw a positive bin beside an empty one.
+        Answer(Sub() main.TSM_Disp_ColStyle.PerformClick(),
+               OnForm(Of DLGColor)(Sub(d)
+                                       d.CmB_Style.SelectedIndex = 2
+                                       d.Button_Ok.PerformClick()
+                                   End Sub))
+        Dim gaps As Integer = OpenSpectrum(main, {8, 0, 8})
+        main.TSM_Disp_LinLog.PerformClick()
+        Pump()
+        Assert.True(BR.child_property(gaps).clr_data(2) > 0)
+        ' With every window slot taken, a zoom is refused and leaves window 0 as it was.
+        Dim title As String = BR.child_property(0).title
+        Dim refused As String = Nothing
+        For k As Integer = 1 To 20
+            BR.graphs(idx).Activate()
+            Pump()
+            Answer(Sub() main.TSM_Disp_Zoom.PerformClick(),
+                   OnForm(Of Zoom)(Sub(z)
+                                       z.txt_zoom_from.Text = "150"
+                                       z.txt_zoom_to.Text = "250"
+                                       z.Button_Ok.PerformClick()
+                                   End Sub),
+                   Function(f)
+                       If f.GetType().Name <> "MessageBoxForm" Then Return False
+                       refused = f.Text
+                       f.BeginInvoke(Sub() f.Close())
+                       Return True
+                   End Function)
+            If refused IsNot Nothing Then Exit For
+        Next
+        Assert.Equal(" Window Error", refused)
+        Assert.Equal(title, BR.child_property(0).title)
     End Sub
 
     <Fact>

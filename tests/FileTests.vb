@@ -28,6 +28,19 @@ Public Class FileTests
         Assert.StartsWith("Loaded DAQ-Data from PSD2: ", BR.graphs(pos).Text)
         Assert.Equal({4, 5, 6}, BR.raw_data(pos).Skip(1).Take(3))
         Assert.Equal({1, 2, 3}, BR.raw_data(pos - 1).Skip(1).Take(3))
+        ' A dot in a folder name does not decide the format: the values preview lists the lines.
+        Dim dotted As String = Path.Combine(Directory.CreateDirectory(Path.Combine(dir, "old.b")).FullName, "d.egy")
+        File.WriteAllLines(dotted, {"-1", "7"})
+        File.WriteAllText(Path.ChangeExtension(dotted, ".inf"), "test spectrum")
+        Dim shown As String = Nothing
+        Answer(Sub() main.TSM_FileOpenDAQ.PerformClick(), FileDialogAnswer(dotted),
+               OnForm(Of File_Select)(Sub(fs)
+                                          fs.RB_Text.Checked = True
+                                          fs.RB_Data.Checked = True
+                                          shown = fs.txt_Info.Text
+                                          fs.Button_ESC.PerformClick()
+                                      End Sub, Function(fs) fs.FileListBox.SelectedItem IsNot Nothing AndAlso Not BoxOpen()))
+        Assert.StartsWith("-1", shown)
     End Sub
 
     <Fact>

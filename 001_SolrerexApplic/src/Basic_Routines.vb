@@ -345,6 +345,7 @@ Module Basic_Routines
         Dim act_val As String = ""
         Dim HV_Act As Long
         Dim HV_Set As Long
+        Dim dptr As Int32
 
         MdiMain.Timer_Refresh.Enabled = False
         Try
@@ -359,13 +360,16 @@ Module Basic_Routines
             If (HV_Act - HV_Set) > 0 Then
                 act_val = USB_Ctrl_Trans("400220DF01FE00", String.Empty)
             End If
-            ' Polls with one blocking USB call per pass until both values match exactly. The set
-            ' value is read only once.
+            ' Polls every 100 ms with one blocking USB call per pass until both values match
+            ' exactly, and gives up after 101 passes. The set value is read only once.
             Do While (HV_Act <> HV_Set)
                 MdiMain.TSS_lbl_info.Text = " Setting High-Voltage of Detector 1"
+                Delay(100)
                 'since USB-call already in control the CtrlPipe will reject a call within it!
                 act_val = USB_Ctrl_Trans(GET_HV_ACT1, String.Empty)
                 HV_Act = (65535 - CLng("&H" & Right(act_val, 4))) * max_pwm
+                dptr += 1
+                If dptr > 100 Then Exit Do
             Loop
 
         Catch ex As Exception
@@ -813,8 +817,9 @@ Module Basic_Routines
             idx = f_indx
             m_titl = child_property(idx).title
         Else
-            ' GetNewWinIdx returns 0 when no slot is left.
+            ' GetNewWinIdx returns 0 when no slot is left, and then nothing is zoomed.
             idx = GetNewWinIdx()             'new index and no graphic array required
+            If idx = 0 Then Exit Sub
             m_titl = child_property(f_indx).title & " zoomed"
             child_property(idx).min_y = child_property(f_indx).min_y
             child_property(idx).Dyn_Flg = child_property(f_indx).Dyn_Flg
@@ -2417,9 +2422,9 @@ Module Basic_Routines
 
                 'Set a dot at the new data position
                 If Log_Flg Then
-                    ' In log mode a bin is drawn at 0 when it or its left neighbour is 0 or less,
-                    ' since Log is undefined there.
-                    If (dwg_data(i - 1) > 0) And (dwg_data(i) > 0) Then
+                    ' In log mode a bin is drawn at 0 when it is 0 or less, since Log is undefined
+                    ' there.
+                    If (dwg_data(i) > 0) Then
                         y0 = CInt(Log(dwg_data(i)) * scalefact)
                     Else
                         y0 = 0

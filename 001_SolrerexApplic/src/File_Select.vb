@@ -134,9 +134,9 @@ Public Class File_Select
 
             file_path = FileListBox.SelectedItem.ToString
 
-            ' The first character after the first dot decides the format. "B" (as in .bcd) is read
+            ' The first character after the last dot decides the format. "B" (as in .bcd) is read
             ' as raw bytes, one value per byte; anything else as one number per text line.
-            If UCase(Mid(file_path, InStr(file_path, ".") + 1, 1)) = "B" Then
+            If UCase(Mid(file_path, InStrRev(file_path, ".") + 1, 1)) = "B" Then
                 Number = ReadBinaryData(file_path)
 
                 ' tmp_data has indices 0 to 4096, and the loop stops once index 4096 is filled.
@@ -226,7 +226,7 @@ Public Class File_Select
 
             file_path = FileListBox.SelectedItem.ToString
 
-            If UCase(Mid(file_path, InStr(file_path, ".") + 1, 1)) = "B" Then
+            If UCase(Mid(file_path, InStrRev(file_path, ".") + 1, 1)) = "B" Then
                 Number = ReadBinaryData(file_path)
 
                 Do While Not Number Is Nothing AndAlso data_idx < Number.Length

@@ -60,7 +60,7 @@ Module Fitting
                         X = (i + lft - atry(1)) / atry(2)
                         e_x = X * X
                         e_val = Exp(-2 * X)
-                        fitcurve(i) = e_val / atry(2)
+                        fitcurve(i) = atry(0) * e_val / atry(2)
                     Case 8            'Laplace 
                         X = (i + lft - atry(1)) / atry(2)
                         e_x = Abs(X)
@@ -831,7 +831,7 @@ FIT_OK:
                     Case 7                'Hamilton  Peak 
                         Y = X * X
                         alam = Exp(-2 * X)
-                        fct = alam / atry(2)
+                        fct = atry(0) * alam / atry(2)
                         '*------------------------------------------------------------------
                         '  and calculate derivatives 
                         dYda(0) = alam / atry(2)
@@ -855,10 +855,10 @@ FIT_OK:
                         '*------------------------------------------------------------------
                         '  and calculate derivatives 
                         dYda(0) = fct / atry(0)
-                        dYda(1) = 4 * atry(0) / atry(2) * Y / (alam * alam) - 8 * atry(0) * (Y * Y) / _
-                         ((alam ^ 3) * atry(2))
-                        dYda(2) = ((4 * atry(0) * X / atry(2)) * Y / (alam * alam)) - (8 * atry(0) * Y * Y _
-                         / (alam ^ 3)) * X / atry(2)
+                        dYda(1) = clog * (4 * atry(0) / atry(2) * Y / (alam * alam) - 8 * atry(0) * (Y * Y) / _
+                         ((alam ^ 3) * atry(2)))
+                        dYda(2) = clog * (((4 * atry(0) * X / atry(2)) * Y / (alam * alam)) - (8 * atry(0) * Y * Y _
+                         / (alam ^ 3)) * X / atry(2))
                         '*------------------------------------------------------------------
                     Case 12               ' Pearson VII Peak 
                         Y = 2 ^ (1 / P) - 1
@@ -866,7 +866,7 @@ FIT_OK:
                         '*------------------------------------------------------------------
                         fct = atry(0) / ((1 + alam) ^ P)
                         dYda(0) = fct / atry(0)
-                        dYda(1) = 8 * P * atry(0) * X * Y * dYda(0) * Y / (1 + alam) / atry(2)
+                        dYda(1) = 8 * P * atry(0) * X * Y * dYda(0) / (1 + alam) / atry(2)
                         dYda(2) = dYda(1) * X
                         '*------------------------------------------------------------------
                     Case 13               ' Student Peak 

@@ -163,8 +163,13 @@ Public Class Marker_Cal
 
         ' CInt parses with the current culture and throws on text that is not a number.
         ref_pos = CInt(Text_RefPos.Text)
-        ' Converts keV to eV, e.g. 8.048 becomes 8048.
-        If RB_Energy.Checked Then E_Peak = CInt(CSng(Text_Egy_Wlen.Text) * 1000)
+        ' Converts keV to eV, e.g. 8.048 becomes 8048, or nm to millionths of a nm. In channel
+        ' mode the box is disabled and lambda stays.
+        If RB_Energy.Checked Then
+            E_Peak = CInt(CSng(Text_Egy_Wlen.Text) * 1000)
+        ElseIf Not RB_Channel.Checked Then
+            lambda = CSng(Text_Egy_Wlen.Text) * 1000000
+        End If
 
         ' VB's "/" on integers yields Double, so nothing is truncated. The quotient equals
         ' distance in mm over channel width in µm: 2800/5200*10 = 280.0/52.00 ≈ 5.4. It drops
@@ -576,7 +581,7 @@ Public Class Marker_Cal
     Private Sub Text_Egy_Wlen_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text_Egy_Wlen.Validated
 
         If RB_Energy.Checked Then
-            E_Peak = CInt(Text_Egy_Wlen.Text) * 1000
+            E_Peak = CInt(CSng(Text_Egy_Wlen.Text) * 1000)
         Else
             ' Converts nm to millionths of a nm, e.g. 0.15418 becomes 154180.
             lambda = CSng(Text_Egy_Wlen.Text) * 1000000
@@ -645,10 +650,10 @@ Public Class Marker_Cal
             WritePrivateProfileString(INI_SECT, "Lambda", lambda.ToString, ini_file)
             WritePrivateProfileString(INI_SECT, "EgyPeak", E_Peak.ToString, ini_file)
             WritePrivateProfileString(INI_SECT, "Reference", ref_pos.ToString, ini_file)
-        End If
 
-        Me.DialogResult = Windows.Forms.DialogResult.OK
-        Me.Close()
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.Close()
+        End If
 
     End Sub
 
