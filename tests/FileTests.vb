@@ -76,6 +76,9 @@ Public Class FileTests
                                       End Sub, Function(fs) fs.FileListBox.SelectedItem IsNot Nothing AndAlso Not BoxOpen()))
         Assert.Equal(" Load DAQ-File", caption)
         Assert.True(stayed)
+        ' A cancelled file dialog opens nothing, and the next open works.
+        Answer(Sub() main.TSM_FileOpenDAQ.PerformClick(), FileDialogAnswer(Nothing))
+        Assert.True(OpenFile(main.TSM_FileOpenDAQ, Write("good.egy", "-1", "5", "6")) > 0)
     End Sub
 
     <Fact>

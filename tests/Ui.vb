@@ -161,10 +161,11 @@ Module Dialogs
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Controls(x)))
     End Function
 
-    ''' <summary>A step that answers Mono's open or save file dialog with the given path.</summary>
+    ''' <summary>A step that answers Mono's open or save file dialog with the given path, or Cancel for Nothing.</summary>
     Public Function FileDialogAnswer(ByVal path As String) As Func(Of Form, Boolean)
         Return Function(f)
                    If f.GetType().FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return False
+                   If path Is Nothing Then Controls(f).OfType(Of Button).First(Function(b) b.Text = "Cancel").PerformClick() : Return Not f.Visible
                    Dim name As ComboBox = Controls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                    name.Text = path
                    Controls(f).OfType(Of Button).First(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()

@@ -1481,8 +1481,8 @@ Public Class File_Select
         Select Case fsel_mode
             Case 1, 3, 5, 7
                 ' A cancelled open dialog leaves SelectedFile empty; Dispose follows the Close
-                ' above.
-                If SelectedFile = String.Empty Then Dispose()
+                ' above, posted, since ShowDialog still uses the form after Load.
+                If SelectedFile = String.Empty Then BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Case Else
                 Exit Sub
         End Select
