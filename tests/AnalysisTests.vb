@@ -194,12 +194,7 @@ Public Class AnalysisTests
                                         f.Txt_Range.Text = ""
                                         f.Button_Ok.PerformClick()
                                     End Sub),
-               Function(f)
-                   If f.GetType().Name <> "MessageBoxForm" Then Return False
-                   caption = f.Text
-                   f.Close()
-                   Return True
-               End Function)
+               CloseMessage(Sub(c) caption = c))
         Assert.Equal(" Invalid Parameter", caption)
     End Sub
 

@@ -68,12 +68,7 @@ Public Class DisplayTests
                                        z.txt_zoom_to.Text = "250"
                                        z.Button_Ok.PerformClick()
                                    End Sub),
-                   Function(f)
-                       If f.GetType().Name <> "MessageBoxForm" Then Return False
-                       refused = f.Text
-                       f.BeginInvoke(Sub() f.Close())
-                       Return True
-                   End Function)
+                   CloseMessage(Sub(c) refused = c))
             If refused IsNot Nothing Then Exit For
         Next
         Assert.Equal(" Window Error", refused)

@@ -201,6 +201,16 @@ Module Dialogs
             Return True
         End Function
 
+    ''' <summary>A step that hands a message box's caption to seen, then closes the box.</summary>
+    Public Function CloseMessage(ByVal seen As Action(Of String)) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If f.GetType().Name <> "MessageBoxForm" Then Return False
+                   seen(f.Text)
+                   f.Close()
+                   Return True
+               End Function
+    End Function
+
     ''' <summary>File > Open Raw-Data (or Calc-Data) of one file, as a user picks it; returns the new window's index.</summary>
     Public Function OpenFile(ByVal item As ToolStripMenuItem, ByVal file As String, ByVal ParamArray more() As Func(Of Form, Boolean)) As Integer
         Dim before As Integer = Solrerex_Applic.Basic_Routines.graphs.Count(Function(g) g IsNot Nothing AndAlso Not g.IsDisposed)
